@@ -1,0 +1,2 @@
+Public Class ClsTassaComune
+End Class

@@ -1,0 +1,3 @@
+Public Class ClsTassaRegione
+
+End Class
