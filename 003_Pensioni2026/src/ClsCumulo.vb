@@ -557,7 +557,7 @@ Public Class ClsCumulo
     End Function
 
 
-    Private Function PercentualeRetributivo(DataCorrente As Date, Mesi95 As Integer, MesiTotali As Integer, Optional ByRef PercTot As Single = 0.0F) As Single
+    Friend Function PercentualeRetributivo(DataCorrente As Date, Mesi95 As Integer, MesiTotali As Integer, Optional ByRef PercTot As Single = 0.0F) As Single
 
         If MesiTotali <= 0 Then
             PercTot = 0

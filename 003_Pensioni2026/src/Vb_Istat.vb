@@ -563,7 +563,7 @@ Module Vb_Istat
 
 #Region "EldazaAvvio"
 
-    Private Sub EldazaCaricaTabellaContributiva()
+    Friend Sub EldazaCaricaTabellaContributiva()
 
         ' Tables.Add throws if PercCont2019 already exists in DsArchivi.
         Dim Tabella As DataTable = DsArchivi.Tables.Add("PercCont2019")
