@@ -320,7 +320,7 @@ Public Class ClsAnagrafe
 
             C_Eta.T_RequisitiPensioneVecchiaia = TabRequisitiPensioneVecchiaia
             C_Eta.DataCessazioneP = DataCessazioneLavoro
-            C_Eta.DataPensione = DataPensione
+            C_Eta.DataPensioneP = DataPensione
             C_TabValori.DataTermineRuolo = DataCessazioneLavoro
             C_DatiUtili_Calcolo.TabellaDatiUtili = DsCalcoli.Tables("DatiUtiliPensione")
             C_Carriera.TabellaMansione = DsArcPensDip.TabMansione

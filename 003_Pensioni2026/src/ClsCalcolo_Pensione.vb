@@ -392,9 +392,9 @@ Public Class ClsCalcolo_Pensione
             _MesiTotaliPensione = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.AnniPensione_DataPensione * 12 + Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.MesiPensione_DataPensione
 
             ' Service up to the end of 1992, 1995 and 2011, each turned into months the same way.
-            _MesiTotaliPensione92 = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.C_Possibilita.Fine92Anni * 12 + Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.C_Possibilita.Fine92Mesi
-            _MesiTotaliPensione95 = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.C_Possibilita.Fine95Anni * 12 + Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.C_Possibilita.Fine95Mesi
-            _MesiTotaliPensione2011 = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.C_Possibilita.Fine2011Anni * 12 + Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.C_Possibilita.Fine2011Mesi
+            _MesiTotaliPensione92 = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.C_Misura.Fine92Anni * 12 + Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.C_Misura.Fine92Mesi
+            _MesiTotaliPensione95 = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.C_Misura.Fine95Anni * 12 + Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.C_Misura.Fine95Mesi
+            _MesiTotaliPensione2011 = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.C_Misura.Fine2011Anni * 12 + Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.C_Misura.Fine2011Mesi
 
 
             _ContingenzaFinaleQuotaA = 0

@@ -207,7 +207,7 @@ Public Class ClsDatiFormAnagrafe
             ' after economic hiring becomes DataErrata, including one built while the year is
             ' still 1900.
             If _DataPensione > _DataImmissioneEconomica = False Then _DataPensione = DataErrata
-            C_Eta.DataPensione(True) = _DataPensione
+            C_Eta.DataPensioneP(True) = _DataPensione
             TrovaDataCessazioneCalcolata()
             _DataCessazioneLavoro = TrovaDataCessazioneLavoro()
             C_TabValori.DataTermineRuolo(True) = _DataCessazioneLavoro
@@ -224,7 +224,7 @@ Public Class ClsDatiFormAnagrafe
             _AnnoPensione = Convert.ToInt16(value)
             _DataPensione = DateSerial(_AnnoPensione, _MesePensione, 1)
             If _DataPensione > _DataImmissioneEconomica = False Then _DataPensione = DataErrata
-            C_Eta.DataPensione(True) = _DataPensione
+            C_Eta.DataPensioneP(True) = _DataPensione
             TrovaDataCessazioneCalcolata()
             _DataCessazioneLavoro = TrovaDataCessazioneLavoro()
             C_TabValori.DataTermineRuolo(True) = _DataCessazioneLavoro

@@ -2,7 +2,7 @@
 ''' Works out service totals and pension percentages at the legal cut-off dates from
 ''' C_TabellaDatiUtili, then writes them as a row of the DatiUtiliPensione table.
 ''' </summary>
-Public Class ClsPensione_CalcoloDatiUtili
+Friend Class ClsPensione_CalcoloDatiUtili
     Inherits ClsCalcolati_DatiUtili
 
     ''' <summary>

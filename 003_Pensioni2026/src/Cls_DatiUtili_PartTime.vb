@@ -163,7 +163,7 @@ Public Class Cls_DatiUtili_PartTime
 		If DsArcPensDip.Tables("ServiziRuolo").Rows.Count = 0 Then
 			Return False
 		End If
-		If DatiAnagrafe(False) = 13 Or DatiAnagrafe(False) = 14 Then
+		If DatiAnagrafe.CodiceMansioneImmissione(False) = 13 Or DatiAnagrafe.CodiceMansioneImmissione(False) = 14 Then
 			Return True
 		End If
 		If DatiAnagrafe.CodiceTipoCalcoloPensione = "C" Then
@@ -199,14 +199,14 @@ Public Class Cls_DatiUtili_PartTime
 			pos = IstAnno.Find(PrimoStat)
 			If pos < 0 Then
 				Dim Oremansione As Integer
-				Oremansione = VBLeggeImporti.Oremansione(DatiAnagrafe(False))
+				Oremansione = VBLeggeImporti.Oremansione(DatiAnagrafe.CodiceMansioneImmissione(False))
 				Dim RcontrDiff As DataRow
 				RcontrDiff = IstAnno.Table.NewRow
 
 				RcontrDiff("codiceLavoratore") = DatiAnagrafe.CodiceDipende
 				RcontrDiff("codiceMotivazione") = 101
 				RcontrDiff("DataInizio") = DatiAnagrafe.DataImmissioneEconomica
-				RcontrDiff("CodiceMansione") = DatiAnagrafe(False)
+				RcontrDiff("CodiceMansione") = DatiAnagrafe.CodiceMansioneImmissione(False)
 				RcontrDiff("Oremansione") = Oremansione
 				RcontrDiff("Orariosvolto") = Oremansione
 				RcontrDiff("AnnoClasseStipendio") = 0

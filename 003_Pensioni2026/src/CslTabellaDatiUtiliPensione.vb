@@ -5,7 +5,7 @@ Public Class CslTabellaDatiUtiliPensione
     ''' 9 are summed as periods before the role, and slot 0 is kept apart as earlier pensions added
     ''' only to cumulative totals.
     ''' </summary>
-    Dim C_Valori(15) As ClsValoriDatiUtiliPensione
+    Friend C_Valori(15) As ClsValoriDatiUtiliPensione
 
     Friend CalcoloEffettuato As Boolean = False
     Friend DatiInseriti_Errati As Boolean = False
@@ -33,7 +33,7 @@ Public Class CslTabellaDatiUtiliPensione
     Dim _DataInizioruolo As Date = DataErrata
     Dim _DataTermineRuolo As Date = DataErrata
     Dim _DataTerminePeriodo As Date = DataErrata
-    Dim _DataFineAnno As Date = DataErrata
+    Protected _DataFineAnno As Date = DataErrata
 
 
     Dim _TipoCalcoloPensione As String = ""
@@ -295,7 +295,7 @@ Public Class CslTabellaDatiUtiliPensione
             _GiorniPeriodePrecedenti = _GiorniPeriodePrecedenti +
                 C_Valori(MyInd).GiorniTotaliPensione
             If C_Valori(MyInd).ValidoPensione = True Then
-                MyAnni = MyAnni + C_Valori(MyInd)(True)
+                MyAnni = MyAnni + C_Valori(MyInd).Anni(True)
                 MyMesi = MyMesi + C_Valori(MyInd).Mesi(True)
                 MyGiorni = MyGiorni + C_Valori(MyInd).Giorni(True)
             End If

@@ -801,7 +801,15 @@ Mesi, Giorni, False, _GiorniMacantiFineAnno)
     End Class
 #End Region
 
-    Public Class EldazaClsValoriTabellaDatiUtili
+    Public Class ClsCalcolati_DatiUtili
+        ''' <summary>
+        ''' The personal data the calculation reads: the program's one DatiAnagrafe.
+        ''' </summary>
+        Friend ReadOnly Property DatiAnagrafe As ClsAnagrafe
+            Get
+                Return Vb_AvvioPensione.DatiAnagrafe
+            End Get
+        End Property
         Friend TabellaDatiUtili As New DataTable
         Private RigaDatiUtiliPensione As DataRow
         Friend TipoCalcoloPensione As String = ""
