@@ -19,7 +19,7 @@ Partial Public Class FrmCumulo
         End Try
     End Sub
 
-    Private Sub EldazaCmdAzzera_Click(sender As Object, e As EventArgs)
+    Private Sub CmdAzzera_Click(sender As Object, e As EventArgs) Handles CmdAzzera.Click
         Dim MsgResult As MsgBoxResult
 
         MsgResult = MsgBox("Cancello Gli archivi?", MsgBoxStyle.YesNo, "Attenzione")
@@ -31,13 +31,15 @@ Partial Public Class FrmCumulo
 
     End Sub
 
-    Private Sub EldazaCmdNuovo_Click(sender As Object, e As EventArgs)
+    Private Sub CmdNuovo_Click(sender As Object, e As EventArgs) Handles CmdNuovo.Click
         ' Commits pending edits of the current record before the new row is added.
         BdsImporti.EndEdit()
         BdsImporti.AddNew()
+        ' Under Mono the position stays on the first row after AddNew; the new row is the last.
+        BdsImporti.MoveLast()
     End Sub
 
-    Private Sub EldazaCmdSalva_Click(sender As Object, e As EventArgs)
+    Private Sub CmdSalva_Click(sender As Object, e As EventArgs) Handles CmdSalva.Click
         Try
             ' Commits the edit in progress so the values still being typed are written into the
             ' table before it is saved.
@@ -49,7 +51,7 @@ Partial Public Class FrmCumulo
             MostraErrore(ex, "Salva dato", "")
         End Try
     End Sub
-    Private Sub EldazaCmdElimina_Click(sender As Object, e As EventArgs)
+    Private Sub CmdElimina_Click(sender As Object, e As EventArgs) Handles CmdElimina.Click
         Dim Msg As String
         Msg = "Elimino il dato corrente" & Chr(13) & "Impossibile annullare" & Chr(13) & "Procedo?"
         ' Any answer other than OK, including closing the box, leaves the record in place.

@@ -97,4 +97,220 @@ Partial Public Class FrmCumulo
     Private EtaAnniDataPensione As Integer
     Private EtaMesiDataPensione As Integer
 
+    ''' <summary>
+    ''' Reads the employee from DatiAnagrafe, builds DsCumulo with the rows saved before, and binds
+    ''' the grids and the entry fields; the entry fields show the employee's current row.
+    ''' </summary>
+    Private Sub FrmCumulo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Try
+            CodiceDip = Vb_AvvioPensione.DatiAnagrafe.CodiceDipende
+            DataPensione = Vb_AvvioPensione.DatiAnagrafe.DataPensione
+            EtaAnniDataPensione = Vb_AvvioPensione.DatiAnagrafe.EtaAnniDataPensione
+            EtaMesiDataPensione = Vb_AvvioPensione.DatiAnagrafe.EtaMesiDataPensione
+            _CoefficienteContributivo = VBCalcoliPensione.ImpPercentualeContributivo(DataPensione, EtaAnniDataPensione, EtaMesiDataPensione, 0)
+
+            AggiornaEtichetta(CodiceDip, EtiCodiceDipende)
+            AggiornaEtichetta(DataPensione, EtiDataPensione)
+            AggiornaEtichetta(DataPensione, EtiDataPensioneA)
+            AggiornaEtichetta(DataPensione, EtiDataPensioneB)
+            AggiornaEtichetta(DataPensione, EtiDataPensioneM)
+            AggiornaEtichetta(EtaAnniDataPensione, EtiAnniDataPensione)
+            AggiornaEtichetta(EtaMesiDataPensione, EtiEtaMesiDataPensione)
+            AggiornaEtichetta(_CoefficienteContributivo, EtCoeffcienteContributivo)
+
+            Dim V As New ClsCreaTabelle
+            Dim TabImporti As New DataTable("_tabellaImportiCumulo")
+            Dim TabMontante As New DataTable("_tabellamontante")
+            Dim TabImportiMedi As New DataTable("_tabellaImportiMedi")
+            Dim TabTipo As New DataTable("TipoContribuzione")
+            V.CreaTabellaEmolumenti_Cumulo(TabImporti)
+            V.CreaTabellaMontante_Cumulo(TabMontante)
+            V.CreaTabellaImportiMedi_Cumulo(TabImportiMedi)
+            V.CreaTipoContribuzione(TabTipo)
+            ' ClsCumulo takes the rows with a code above 0 as the contributing ones.
+            TabTipo.Rows.Add(0, "Solo diritto")
+            TabTipo.Rows.Add(1, "Effettiva")
+            DsCumulo = New DataSet("DsCumulo")
+            DsCumulo.Tables.AddRange({TabImporti, TabMontante, TabImportiMedi, TabTipo})
+
+            If IO.File.Exists(FileDsCumulo) Then TabImporti.ReadXml(FileDsCumulo)
+            ' A row added on this form belongs to the employee shown.
+            TabImporti.Columns("CodiceDipende").DefaultValue = CodiceDip
+
+            BdsImporti = New BindingSource(DsCumulo, "_tabellaImportiCumulo")
+            BdsImporti.Filter = "CodiceDipende = '" & Replace(CodiceDip, "'", "''") & "'"
+
+            GrdImporti.AutoGenerateColumns = False
+            GrdImporti.DataSource = BdsImporti
+            GrdMontante.AutoGenerateColumns = False
+            GrdMontante.DataSource = TabMontante
+            GrdStipendioMedio.AutoGenerateColumns = False
+            GrdStipendioMedio.DataSource = TabImportiMedi
+
+            DbcTipoContribuzione.DataSource = TabTipo
+            DbcTipoContribuzione.DisplayMember = "NomeTipoContribuzione"
+            DbcTipoContribuzione.ValueMember = "CodiceTipoContribuzione"
+
+            MtxtAnno.DataBindings.Add("Text", BdsImporti, "Anno")
+            MtxtSettimaneDiritto.DataBindings.Add("Text", BdsImporti, "SettimaneDiritto")
+            MtxtSettimaneMisura.DataBindings.Add("Text", BdsImporti, "SettimaneMisura")
+            TxtImportoEmolumenti.DataBindings.Add("Text", BdsImporti, "ImpRetrAnnoCorrente")
+            TxtTipoValuta.DataBindings.Add("Text", BdsImporti, "TipoValuta")
+            CkUsa18Perc.DataBindings.Add("Checked", BdsImporti, "Usa18Perc")
+            DbcTipoContribuzione.DataBindings.Add("SelectedValue", BdsImporti, "CodiceTipoContribuzione")
+            EtiAliquotaContribuzione.DataBindings.Add("Text", BdsImporti, "AliquotaContribuzione")
+
+        Catch ex As Exception
+            MostraErrore(ex, "Apertura Cumulo", "FrmCumulo_Load")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The file in CartellaArchivi that keeps the emoluments of every employee.
+    ''' </summary>
+    Private ReadOnly Property FileDsCumulo As String
+        Get
+            Return IO.Path.Combine(CartellaArchivi, "DsCumulo.xml")
+        End Get
+    End Property
+
+    Private Sub SalvaDati_DsCumulo_XML()
+        DsCumulo.Tables("_tabellaImportiCumulo").WriteXml(FileDsCumulo)
+    End Sub
+
+    Private Sub CmdChiudi_Click(sender As Object, e As EventArgs) Handles CmdChiudi.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Runs ClsCumulo on the employee's rows and shows its results. A quota whose period has no
+    ''' weeks keeps its labels blank.
+    ''' </summary>
+    Private Sub CmdCalcola_Click(sender As Object, e As EventArgs) Handles CmdCalcola.Click
+        Try
+            BdsImporti.EndEdit()
+
+            Dim C As New ClsCumulo
+            C.Ds = DsCumulo
+            C.CodiceDipende = CodiceDip
+            C.DataPensione = DataPensione
+            C.AnnoPensione = DataPensione.Year
+            C.AnnoFin = DataPensione.Year
+            C.CoefficienteContributivo = _CoefficienteContributivo
+            C.Calcola()
+
+            For Each Etichetta As Label In {EtiAnniMisura92, EtiMesiMisura92, EtiGiorniMisura92, EtiPercRet_Quota_A, EtiAnnoUltimoStipendio,
+                    EtiSettimaneUltimoStipendio, EtiImpUltimoStipendio, EtiImpAnnuoUltimoStipendio, EtiPercIstatAnnoStip, EtiPercIstatAnnoPens,
+                    EtiPercIstat, EtiImpUltimoStipendioRivalutato, EtiImpAnnuoQuotaA, EtiImpMensileQuotaA, EtiMensQuotaA,
+                    EtiAnnoMinB, EtiAnnoMaxB, EtiAnniMisura95, EtiMesiMisura95, EtiGiorniMisura95, EtiPercRet_Quota_B, EtiNumeroSettimaneQuotaB,
+                    EtiComplessivoTecnico, EtiImportoMedioAnnuo_QuotaB, EtiImportoMedioMensile_QuotaB, EtiImpAnnuoPensione_QuotaB,
+                    EtiImpMensilePensione_QuotaB, EtiMensQuotaB,
+                    EtiMOntanteContributivo, EtiImpAnnuoPensione_QuotaC, EtiImpMensilePensione_QuotaC, EtiMensQuotaC}
+                Etichetta.Text = ""
+            Next
+
+            If C.SettimaneMisura92 > 0 Then
+                AggiornaEtichetta(C.AnniMisura92, EtiAnniMisura92)
+                AggiornaEtichetta(C.MesiMisura92, EtiMesiMisura92)
+                AggiornaEtichetta(C.GiorniMisura92, EtiGiorniMisura92)
+                AggiornaEtichetta(C.PercRet_Quota_A, EtiPercRet_Quota_A)
+                AggiornaEtichetta(C.AnnoUltimoStipendio, EtiAnnoUltimoStipendio)
+                AggiornaEtichetta(C.SettimaneUltimoStipendio, EtiSettimaneUltimoStipendio)
+                AggiornaEtichetta(C.ImpUltimoStipendio, EtiImpUltimoStipendio, 2)
+                AggiornaEtichetta(C.ImpAnnuoUltimoStipendio, EtiImpAnnuoUltimoStipendio, 2)
+                AggiornaEtichetta(C.PercIstatAnnoStip, EtiPercIstatAnnoStip)
+                AggiornaEtichetta(C.PercIstatAnnoPens, EtiPercIstatAnnoPens)
+                AggiornaEtichetta(C.PercIstat, EtiPercIstat)
+                AggiornaEtichetta(C.ImpUltimoStipendioRivalutato, EtiImpUltimoStipendioRivalutato, 2)
+                AggiornaEtichetta(C.ImpAnnuoPensione_QuotaA, EtiImpAnnuoQuotaA, 2)
+                AggiornaEtichetta(C.ImpMensilePensione_QuotaA, EtiImpMensileQuotaA, 2)
+                AggiornaEtichetta(C.ImpMensilePensione_QuotaA, EtiMensQuotaA, 2)
+            End If
+
+            If C.SettimaneMisura95 > 0 Then
+                AggiornaEtichetta(C.AnnoMinB, EtiAnnoMinB)
+                AggiornaEtichetta(C.AnnoMaxB, EtiAnnoMaxB)
+                AggiornaEtichetta(C.AnniMisura95, EtiAnniMisura95)
+                AggiornaEtichetta(C.MesiMisura95, EtiMesiMisura95)
+                AggiornaEtichetta(C.GiorniMisura95, EtiGiorniMisura95)
+                AggiornaEtichetta(C.PercRet_Quota_B, EtiPercRet_Quota_B)
+                AggiornaEtichetta(C.NumeroSettimane_QuotaB, EtiNumeroSettimaneQuotaB)
+                AggiornaEtichetta(C.ImportoComplessivo_QuotaB, EtiComplessivoTecnico, 2)
+                AggiornaEtichetta(C.ImportoMedioAnnuo_QuotaB, EtiImportoMedioAnnuo_QuotaB, 2)
+                AggiornaEtichetta(C.ImportoMedioMensile_QuotaB, EtiImportoMedioMensile_QuotaB, 2)
+                AggiornaEtichetta(C.ImpAnnuoPensione_QuotaB, EtiImpAnnuoPensione_QuotaB, 2)
+                AggiornaEtichetta(C.ImpMensilePensione_QuotaB, EtiImpMensilePensione_QuotaB, 2)
+                AggiornaEtichetta(C.ImpMensilePensione_QuotaB, EtiMensQuotaB, 2)
+            End If
+
+            If C.MontanteContributivo > 0 Then
+                AggiornaEtichetta(C.MontanteContributivo, EtiMOntanteContributivo, 2)
+                AggiornaEtichetta(C.ImpAnnuoPensione_QuotaC, EtiImpAnnuoPensione_QuotaC, 2)
+                AggiornaEtichetta(C.ImpMensilePensione_QuotaC, EtiImpMensilePensione_QuotaC, 2)
+                AggiornaEtichetta(C.ImpMensilePensione_QuotaC, EtiMensQuotaC, 2)
+            End If
+
+            AggiornaEtichetta(C.ImpMensilePensione_Tot, EtiMensTot, 2)
+
+            AggiornaEtichetta(C.SettimaneTotDiritto, EtiSettimaneTotDiritto)
+            AggiornaEtichetta(C.AnniTotDiritto, EtiAnniTotDiritto)
+            AggiornaEtichetta(C.MesiTotDiritto, EtiMesiTotDiritto)
+            AggiornaEtichetta(C.GiorniTotDiritto, EtiGiorniTotDiritto)
+            AggiornaEtichetta(C.SettimaneTotUtili, EtiSettimaneTotUtili)
+            AggiornaEtichetta(C.AnniTotUtili, EtiAnniTotUtili)
+            AggiornaEtichetta(C.MesiTotUtili, EtiMesiTotUtili)
+            AggiornaEtichetta(C.GiorniTotUtili, EtiGiorniTotUtili)
+
+        Catch ex As Exception
+            MostraErrore(ex, "Calcola Cumulo", "CmdCalcola_Click")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A year typed gives the current row the contribution rate of that year.
+    ''' </summary>
+    Private Sub MtxtAnno_TextChanged(sender As Object, e As EventArgs) Handles MtxtAnno.TextChanged
+        Try
+            If BdsImporti Is Nothing OrElse BdsImporti.Current Is Nothing Then Exit Sub
+            Dim Anno As Integer = Val(MtxtAnno.Text)
+            If Anno < 1900 Then Exit Sub
+            Dim Aliquota As Single = Vb_DsArc.AliquotaContribuzione(Anno, "LavDip_Statali", -1)
+            BdsImporti.Current("AliquotaContribuzione") = Aliquota
+            AggiornaEtichetta(Aliquota, EtiAliquotaContribuzione)
+        Catch ex As Exception
+            MostraErrore(ex, "Anno", "MtxtAnno_TextChanged")
+        End Try
+    End Sub
+
+    Private Sub MtxtSettimaneDiritto_TextChanged(sender As Object, e As EventArgs) Handles MtxtSettimaneDiritto.TextChanged
+        Dim Anni, Mesi, Giorni As Integer
+        DividiSettimane(Val(MtxtSettimaneDiritto.Text), Anni, Mesi, Giorni)
+        AggiornaEtichetta(Anni, EtiAnniDiritto)
+        AggiornaEtichetta(Mesi, EtiMesiDiritto)
+        AggiornaEtichetta(Giorni, EtiGiorniDiritto)
+    End Sub
+
+    Private Sub MtxtSettimaneMisura_Leave(sender As Object, e As EventArgs) Handles MtxtSettimaneMisura.Leave
+        Dim Anni, Mesi, Giorni As Integer
+        DividiSettimane(Val(MtxtSettimaneMisura.Text), Anni, Mesi, Giorni)
+        AggiornaEtichetta(Anni, EtiAnniMisura)
+        AggiornaEtichetta(Mesi, EtiMesiMisura)
+        AggiornaEtichetta(Giorni, EtiGiorniMisura)
+    End Sub
+
+    ''' <summary>
+    ''' Leaving an entry field puts its value into the current row.
+    ''' </summary>
+    Private Sub Campo_Leave(sender As Object, e As EventArgs) Handles MtxtAnno.Leave, MtxtSettimaneDiritto.Leave, MtxtSettimaneMisura.Leave,
+            TxtImportoEmolumenti.Leave, TxtTipoValuta.Leave, DbcTipoContribuzione.Leave
+        Try
+            If BdsImporti.Current Is Nothing Then Exit Sub
+            For Each Legame As Binding In CType(sender, Control).DataBindings
+                Legame.WriteValue()
+            Next
+        Catch ex As Exception
+            MostraErrore(ex, "Inserimento dati", CType(sender, Control).Name)
+        End Try
+    End Sub
+
 End Class

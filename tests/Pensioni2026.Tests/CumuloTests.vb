@@ -1,0 +1,129 @@
+Imports System.Reflection
+Imports Pensioni_2026
+
+''' <summary>
+''' FrmCumulo driven as the user does: Nuovo, the entry fields (left with Leave), then the buttons.
+''' Each test keeps its archive in a folder of its own.
+''' </summary>
+Public Class CumuloTests
+
+    Private Shared Function ApriCumulo() As FrmCumulo
+        Dim F As New FrmCumulo
+        F.Show()
+        Return F
+    End Function
+
+    Private Shared Sub NuovaCartella()
+        Programma.Avvia()
+        Vb_AvvioPensione.CartellaArchivi = IO.Path.Combine(IO.Path.GetTempPath(), "Cumulo" & Guid.NewGuid.ToString("N"))
+        IO.Directory.CreateDirectory(Vb_AvvioPensione.CartellaArchivi)
+    End Sub
+
+    Private Shared Sub Scrivi(Campo As Control, Testo As String)
+        Campo.Text = Testo
+        GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Campo, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>One yearly row typed in the entry fields.</summary>
+    Private Shared Sub AggiungiAnno(F As FrmCumulo, Anno As Integer, Settimane As Integer, Importo As Integer)
+        F.CmdNuovo.PerformClick()
+        Scrivi(F.MtxtAnno, Anno.ToString)
+        Scrivi(F.MtxtSettimaneDiritto, Settimane.ToString)
+        Scrivi(F.MtxtSettimaneMisura, Settimane.ToString)
+        Scrivi(F.TxtImportoEmolumenti, Importo.ToString)
+    End Sub
+
+    ''' <summary>Runs Azione, answering every message box with Risposta.</summary>
+    Private Shared Sub Rispondi(Risposta As DialogResult, Azione As Action)
+        Dim Orologio As New Timer With {.Interval = 50}
+        AddHandler Orologio.Tick, Sub()
+                                      For Each Finestra As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                          If Finestra.Modal AndAlso Finestra.GetType().Name = "MessageBoxForm" Then Finestra.DialogResult = Risposta
+                                      Next
+                                  End Sub
+        Orologio.Start()
+        Try
+            Azione()
+        Finally
+            Orologio.Stop()
+        End Try
+    End Sub
+
+    Private Shared Function Calcola(Anni As Integer()) As FrmCumulo
+        NuovaCartella()
+        Dim F = ApriCumulo()
+        Dim Messaggi_ = Messaggi.Raccogli(Sub()
+                                              For Each Anno In Anni
+                                                  AggiungiAnno(F, Anno, 52, 20000 + (Anno - 1990) * 1000)
+                                              Next
+                                              F.CmdCalcola.PerformClick()
+                                          End Sub)
+        Assert.Empty(Messaggi_)
+        Return F
+    End Function
+
+    <Fact>
+    Public Sub CalcolaMostraLeTreQuoteEIlTotaleMensile()
+        Dim F = Calcola({1990, 1991, 1994, 1995, 2000, 2001})
+        Assert.Equal("2", F.EtiAnniMisura92.Text)
+        Assert.Equal("2", F.EtiAnniMisura95.Text)
+        Assert.Equal("312", F.EtiSettimaneTotDiritto.Text)
+        Assert.NotEqual("", F.EtiMOntanteContributivo.Text)
+        Dim A = CDbl(F.EtiMensQuotaA.Text), B = CDbl(F.EtiMensQuotaB.Text), C = CDbl(F.EtiMensQuotaC.Text)
+        Assert.True(A > 0 AndAlso B > 0)
+        Assert.Equal(F.EtiImpMensileQuotaA.Text, F.EtiMensQuotaA.Text)
+        Assert.Equal(F.EtiImpMensilePensione_QuotaB.Text, F.EtiMensQuotaB.Text)
+        Assert.Equal(F.EtiImpMensilePensione_QuotaC.Text, F.EtiMensQuotaC.Text)
+        Assert.InRange(Math.Abs(CDbl(F.EtiMensTot.Text) - (A + B + C)), 0, 0.02)
+        F.Close()
+    End Sub
+
+    <Fact>
+    Public Sub UnPeriodoSenzaRigheLasciaVuoteLeEtichetteDellaSuaQuota()
+        Dim F = Calcola({1994, 1995})
+        For Each Etichetta In {F.EtiAnniMisura92, F.EtiPercRet_Quota_A, F.EtiImpMensileQuotaA, F.EtiMensQuotaA,
+                               F.EtiMOntanteContributivo, F.EtiImpMensilePensione_QuotaC, F.EtiMensQuotaC}
+            Assert.Equal("", Etichetta.Text)
+        Next
+        Assert.NotEqual("", F.EtiMensQuotaB.Text)
+        Assert.Equal(F.EtiMensQuotaB.Text, F.EtiMensTot.Text)
+        F.Close()
+    End Sub
+
+    <Fact>
+    Public Sub UnAnnoDigitatoDaAllaRigaLaSuaAliquota()
+        NuovaCartella()
+        Dim F = ApriCumulo()
+        Messaggi.Raccogli(Sub() AggiungiAnno(F, 1990, 52, 20000))
+        Dim Aliquota As Single = Vb_DsArc.AliquotaContribuzione(1990, "LavDip_Statali", -1)
+        Assert.True(Aliquota > 0)
+        Assert.Equal(CDbl(Aliquota), CDbl(F.EtiAliquotaContribuzione.Text))
+        Assert.Equal(Aliquota, CSng(F.GrdImporti.Rows(0).Cells(F.DataGridViewTextBoxColumn34.Index).Value))
+        Assert.Equal("1", F.EtiAnniDiritto.Text)
+        Assert.Equal("1", F.EtiAnniMisura.Text)
+        F.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SalvaERiapriRidaLeRighe_EliminaEAzzeraLeTolgono()
+        NuovaCartella()
+        Dim F = ApriCumulo()
+        Messaggi.Raccogli(Sub()
+                              For Each Anno In {1990, 1995, 2000}
+                                  AggiungiAnno(F, Anno, 52, 20000)
+                              Next
+                              F.CmdSalva.PerformClick()
+                          End Sub)
+        F.Close()
+
+        Dim G = ApriCumulo()
+        Assert.Equal({"1990", "1995", "2000"}, G.GrdImporti.Rows.Cast(Of DataGridViewRow).Select(Function(R) R.Cells(0).Value.ToString))
+        Messaggi.Raccogli(Sub() G.CmdElimina.PerformClick())
+        Assert.Equal(3, G.GrdImporti.Rows.Count)
+        Rispondi(DialogResult.OK, Sub() G.CmdElimina.PerformClick())
+        Assert.Equal(2, G.GrdImporti.Rows.Count)
+        Rispondi(DialogResult.Yes, Sub() G.CmdAzzera.PerformClick())
+        Assert.Equal(0, G.GrdImporti.Rows.Count)
+        G.Close()
+    End Sub
+End Class
