@@ -342,7 +342,7 @@ Public Class ClsCumulo
         ImpMensilePensione_QuotaC = Decimal.MinValue
         Try
             Dim DsImporti As DataTable
-            DsImporti = Ds.Tables("_tabellaImportiCumulo")
+            DsImporti = TabEmolumenti
             Dim Dr() As DataRow = DsImporti.Select("Anno >1996")
             If Dr.Length > 0 Then
                 CalcolaMontante(Ds.Tables("_tabellamontante"), TabEmolumenti, MontanteContributivo)
