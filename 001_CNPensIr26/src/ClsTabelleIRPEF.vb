@@ -299,10 +299,10 @@ Public Class ClsTabelleIRPEF
         ' 10000000 closes the last range of each period.
         Dim Importofine() As Decimal = {3000, 8000, 15000, 55000, 10000000, _
                                        15000, 28000, 50000, 10000000}
-        Dim detrazione() As Decimal = {0.0, 1840.0, 1338, 1338, 0, _
+        Dim detrazione() As Decimal = {0.0, 1840.0, 502, 1338, 0, _
                                1880, 1190, 1910, 0}
-        Dim detrazioneMin() As Decimal = {690, 690, 0, 1725, 1255, _
-                                         1255, 0, 713, 700, 700, 0}
+        Dim detrazioneMin() As Decimal = {690, 690, 1338, 1338, 0, _
+                                         690, 1910, 1910, 0}
         For Each item As DateTime In DataDal
             Dim Riga As DataRow = TabDateDetrazioniLavoroDipendente.NewRow()
             With Riga
@@ -340,7 +340,7 @@ Public Class ClsTabelleIRPEF
         Dim Importofine() As Decimal = {15493.71, 30987.41, 51645.69, 10000000, _
                                       15000, 29000, 29200, 34700, 35000, 35100, 35200, 40000, 80000, 100000000}
         Dim detrazione() As Decimal = {546.18, 496.6, 459.42, 422.23, 110.0, _
-                                       0, 0, 0, 0, 0, 0, 0, 0, 690, 0}
+                                       0, 0, 0, 0, 0, 0, 0, 690, 0}
         Dim detrazioneMin() As Decimal = {0, 0, 0, 0, 800, _
                                           690, 700, 710, 720, 710, 700, 690, -1, 0}
         For Each item As DateTime In DataDal
