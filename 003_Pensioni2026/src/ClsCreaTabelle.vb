@@ -249,10 +249,10 @@ Public Class ClsCreaTabelle
             Me.Inserisci_Colonna(_tabella, "Anno", "System.Int16", "Anno", , 1990)
             Me.Inserisci_Colonna(_tabella, "MontanteAnniprecedenti", "System.Decimal", "MontanteAnniprecedenti", , 0)
             Me.Inserisci_Colonna(_tabella, "PIL", "System.Single", "PIL", , 0)
-            ' Revalues the prior total by the PIL percentage: 1000 with PIL 2.5 gives 1000 + 1000
-            ' * 2.5 / 100 = 1025. Because the column is computed, the 0 default passed here is
+            ' Revalues the prior total by the PIL index: 1000 with PIL 1.025 gives 1000 * 1.025
+            ' = 1025. Because the column is computed, the 0 default passed here is
             ' ignored.
-            Me.Inserisci_Colonna(_tabella, "MontanteContrRivalutato", "System.Decimal", "MontanteContrRivalutato", , 0, , "MontanteAnniprecedenti +MontanteAnniprecedenti * PIL/100")
+            Me.Inserisci_Colonna(_tabella, "MontanteContrRivalutato", "System.Decimal", "MontanteContrRivalutato", , 0, , "MontanteAnniprecedenti * PIL")
             Me.Inserisci_Colonna(_tabella, "ImpRetrAnnoCorrente", "System.Decimal", "ImpRetrAnnoCorrente", , 0)
             Me.Inserisci_Colonna(_tabella, "ImpPerc18", "System.Decimal", "ImpPerc18", , 0)
             ' Current-year pay plus the 18% share, e.g. 1000 + 180 = 1180. As a computed column it

@@ -481,7 +481,7 @@ Public Class ClsDatiFormAnagrafe
             ' 01/03/2025 gives 28/02/2025.
             _DataCessazioneCalcolata = _DataPensione.AddDays(-1)
         Else
-            _DataPensione = DataErrata
+            _DataCessazioneCalcolata = DataErrata
         End If
         ' Same precedence as for the pension date: an end of service not after the economic hiring
         ' date is rejected and the message is set.

@@ -299,8 +299,8 @@ Module VbClassiPensione
 
                 If Tipo = "S" Or Tipo = "N" Then
                     FlagCalcoloSucc = False
-                    If _DataCessazione <= DataErrata Then Throw New InvalidOperationException("La data successiva sembra errata - Impossibile calcolare l'età")
-                    If _DataCessazione <= _DataNascita Then Throw New InvalidOperationException("La data successiva è anteriore a quella di nascita - Impossibile calcolare l'età")
+                    If _DataSuccessiva <= DataErrata Then Throw New InvalidOperationException("La data successiva sembra errata - Impossibile calcolare l'età")
+                    If _DataSuccessiva <= _DataNascita Then Throw New InvalidOperationException("La data successiva è anteriore a quella di nascita - Impossibile calcolare l'età")
                     ' The "S" results have no year-end outputs; the optional arguments of
                     ' _Calcola absorb them.
                     FlagCalcoloSucc = Me._Calcola(_DataSuccessiva, Anni, Mesi, Giorni, GiorniTotali)
