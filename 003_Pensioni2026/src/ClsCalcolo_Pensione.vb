@@ -838,7 +838,7 @@ Public Class ClsCalcolo_Pensione
             ' after this call.
             Vb_AvvioPensione.CAV_CalcoloTasse_Dll.Ricalcola()
 
-            _ImpIrpefLordo = Vb_AvvioPensione.CAV_CalcoloTasse_Dll.ImpIrpefLordo
+            IrpefLordo = Vb_AvvioPensione.CAV_CalcoloTasse_Dll.ImpIrpefLordo
 
             IrpefSuPensione = Vb_AvvioPensione.CAV_CalcoloTasse_Dll.ImpIrpefNetto
             ' Annual deductions from the tax component are turned into monthly figures.
