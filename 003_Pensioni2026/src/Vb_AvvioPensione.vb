@@ -19,8 +19,11 @@ Module Vb_AvvioPensione
     Friend Sep As Integer
     Friend SepC As Integer
     Friend DatoFormat As String = "###,###,###.#0"
-    ''' <summary>Only the Eldaza OleDb variants use it; the program reads the tables in memory.</summary>
-    Friend CnStipendi As New OleDb.OleDbConnection
+    ''' <summary>
+    ''' Only the Eldaza OleDb variants use it; the program reads the tables in memory. Left unset:
+    ''' Mono has no OleDb, and its constructor throws there.
+    ''' </summary>
+    Friend CnStipendi As OleDb.OleDbConnection
 
     Friend TabRegione As New DataTable("TabRegione")
 
