@@ -28,6 +28,10 @@ Partial Class MdiFrmBase
         Me.MnuTabelle = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuRaccordiIstat = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuVaria = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuCalcoli = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuAnagrafe = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuCalcoloPensione = New System.Windows.Forms.ToolStripMenuItem()
+        Me.MnuCumulo = New System.Windows.Forms.ToolStripMenuItem()
         Me.EtiMessaggio = New System.Windows.Forms.Label()
         Me.BarraStato = New System.Windows.Forms.StatusBar()
         Me.PnlMessaggio = New System.Windows.Forms.StatusBarPanel()
@@ -37,7 +41,7 @@ Partial Class MdiFrmBase
         '
         'MenuPrincipale
         '
-        Me.MenuPrincipale.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuFile, Me.MnuTabelle})
+        Me.MenuPrincipale.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuFile, Me.MnuCalcoli, Me.MnuTabelle})
         Me.MenuPrincipale.Location = New System.Drawing.Point(0, 0)
         Me.MenuPrincipale.Name = "MenuPrincipale"
         Me.MenuPrincipale.Size = New System.Drawing.Size(1024, 24)
@@ -69,6 +73,27 @@ Partial Class MdiFrmBase
         '
         Me.MnuVaria.Name = "MnuVaria"
         Me.MnuVaria.Text = "Tabelle di &lavoro"
+        '
+        'MnuCalcoli
+        '
+        Me.MnuCalcoli.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MnuAnagrafe, Me.MnuCalcoloPensione, Me.MnuCumulo})
+        Me.MnuCalcoli.Name = "MnuCalcoli"
+        Me.MnuCalcoli.Text = "&Calcoli"
+        '
+        'MnuAnagrafe
+        '
+        Me.MnuAnagrafe.Name = "MnuAnagrafe"
+        Me.MnuAnagrafe.Text = "&Anagrafe"
+        '
+        'MnuCalcoloPensione
+        '
+        Me.MnuCalcoloPensione.Name = "MnuCalcoloPensione"
+        Me.MnuCalcoloPensione.Text = "Calcolo &pensione"
+        '
+        'MnuCumulo
+        '
+        Me.MnuCumulo.Name = "MnuCumulo"
+        Me.MnuCumulo.Text = "C&umulo"
         '
         'EtiMessaggio
         '
@@ -124,6 +149,10 @@ Partial Class MdiFrmBase
     Friend WithEvents MnuTabelle As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MnuRaccordiIstat As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MnuVaria As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuCalcoli As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuAnagrafe As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuCalcoloPensione As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuCumulo As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EtiMessaggio As System.Windows.Forms.Label
     Friend WithEvents BarraStato As System.Windows.Forms.StatusBar
     Friend WithEvents PnlMessaggio As System.Windows.Forms.StatusBarPanel

@@ -24,6 +24,30 @@ Public Class MdiFrmBase
         End Try
     End Sub
 
+    Private Sub MnuAnagrafe_Click(sender As Object, e As EventArgs) Handles MnuAnagrafe.Click
+        Try
+            Dim Frm As New FrmAnagrafe
+            Frm.MdiParent = Me
+            Frm.Show()
+        Catch ex As Exception
+            MostraErrore(ex, "Apertura anagrafe", "MnuAnagrafe_Click")
+        End Try
+    End Sub
+
+    Private Sub MnuCalcoloPensione_Click(sender As Object, e As EventArgs) Handles MnuCalcoloPensione.Click
+        FrmResoconti.CalcolaPensione()
+    End Sub
+
+    Private Sub MnuCumulo_Click(sender As Object, e As EventArgs) Handles MnuCumulo.Click
+        Try
+            Dim Frm As New FrmCumulo
+            Frm.MdiParent = Me
+            Frm.Show()
+        Catch ex As Exception
+            MostraErrore(ex, "Apertura Cumulo", "MnuCumulo_Click")
+        End Try
+    End Sub
+
     Private Sub MnuEsci_Click(sender As Object, e As EventArgs) Handles MnuEsci.Click
         Me.Close()
     End Sub

@@ -27,6 +27,10 @@ Module Vb_AvvioPensione
 
     Friend TabRegione As New DataTable("TabRegione")
 
+    Friend DatiAnagrafe As ClsAnagrafe
+    Friend CAV_CalcoloPensione As ClsCalcolo_Pensione
+    Friend CAV_CalcoloTasse_Dll As CNPensIr_26.ClsCalcoloIrpef
+
     Friend DsCalcoli As New ClsDsCalcoli
     Friend DsRiepilogoStipendi As New ClsDsRiepilogoStipendi
     Friend DsPensione As New ClsDsPensione
@@ -67,6 +71,12 @@ Module Vb_AvvioPensione
             CaricaAliquotaContributiva()
             CaricaPensioneMinima()
             CaricaAnniScolastici()
+
+            CAV_CalcoloTasse_Dll = New CNPensIr_26.ClsCalcoloIrpef
+            DatiAnagrafe = New ClsAnagrafe
+            DatiAnagrafe.TabRequisitiPensioneVecchiaia = DsArchivi.RequisitiPensioneVecchiaia
+            DatiAnagrafe.DatiIniziali()
+            CAV_CalcoloPensione = New ClsCalcolo_Pensione
         Catch ex As Exception
             MostraErrore(ex, "Avvio del programma", "CaricaDatiAvvio")
         End Try
