@@ -18,16 +18,10 @@ Module VBCalcoliPensione
             ElseIf Anni > EtaMassima Then
                 Anni = EtaMassima : Mesi = 0
             End If
+            ' In date order: the first row of the age, then each later one that starts by Data.
             Dim RigaScelta As DataRow = Nothing
-            For Each Riga As DataRow In Tabella.Rows
-                If Riga("ETA") <> Anni Then Continue For
-                If IsNothing(RigaScelta) Then
-                    RigaScelta = Riga
-                ElseIf Riga("DataInizio") <= Data And (Riga("DataInizio") > RigaScelta("DataInizio") Or RigaScelta("DataInizio") > Data) Then
-                    RigaScelta = Riga
-                ElseIf Riga("DataInizio") < RigaScelta("DataInizio") And RigaScelta("DataInizio") > Data Then
-                    RigaScelta = Riga
-                End If
+            For Each Riga As DataRow In Tabella.Select("", "DataInizio ASC")
+                If Riga("ETA") = Anni AndAlso (IsNothing(RigaScelta) OrElse Riga("DataInizio") <= Data) Then RigaScelta = Riga
             Next
             If Not IsNothing(RigaScelta) Then Return RigaScelta(Mesi.ToString)
         Catch ex As Exception
