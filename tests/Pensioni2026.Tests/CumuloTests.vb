@@ -97,7 +97,7 @@ Public Class CumuloTests
         Messaggi.Raccogli(Sub() AggiungiAnno(F, 1990, 52, 20000))
         Dim Aliquota As Single = Vb_DsArc.AliquotaContribuzione(1990, "LavDip_Statali", -1)
         Assert.True(Aliquota > 0)
-        Assert.Equal(CDbl(Aliquota), CDbl(F.EtiAliquotaContribuzione.Text))
+        Assert.Equal(Aliquota, CSng(F.EtiAliquotaContribuzione.Text))
         Assert.Equal(Aliquota, CSng(F.GrdImporti.Rows(0).Cells(F.DataGridViewTextBoxColumn34.Index).Value))
         Assert.Equal("1", F.EtiAnniDiritto.Text)
         Assert.Equal("1", F.EtiAnniMisura.Text)

@@ -1,13 +1,21 @@
 ''' <summary>
 ''' Runs the program's start-up routine once for all the tests, as Sub Main does before it shows
-''' the main window.
+''' the main window, with the Italian settings of the program's users.
 ''' </summary>
 Friend Module Programma
     Private Avviato As Boolean
 
     Friend Sub Avvia()
-        If Avviato Then Exit Sub
-        Pensioni_2026.Vb_AvvioPensione.CaricaDatiAvvio()
-        Avviato = True
+        If Not Avviato Then
+            Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("it-IT")
+            Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.DefaultThreadCurrentCulture
+            Pensioni_2026.Vb_AvvioPensione.CaricaDatiAvvio()
+            Avviato = True
+        End If
+        ' Each test starts from a new employee, as the start-up routine makes it.
+        Pensioni_2026.Vb_AvvioPensione.DatiAnagrafe = New Pensioni_2026.ClsAnagrafe With {
+            .TabRequisitiPensioneVecchiaia = Pensioni_2026.Vb_AvvioPensione.DsArchivi.RequisitiPensioneVecchiaia}
+        Pensioni_2026.Vb_AvvioPensione.DatiAnagrafe.DatiIniziali()
+        Pensioni_2026.Vb_AvvioPensione.FlagCalcolaPensione = 0
     End Sub
 End Module
