@@ -7,15 +7,7 @@ Module Vb_DsArc
     ''' </summary>
     Friend Function AliquotaContribuzione(ByVal Anno As Integer, ByVal Tipo As String, ByVal Stato As Integer) As Single
         Try
-            Dim Tabella As DataTable = DsStipendi.AliquotaContributiva
-            Dim minAnno As Integer = Tabella.Rows(0).Item("Anno")
-            Dim maxAnno As Integer = Tabella.Rows(Tabella.Rows.Count - 1).Item("Anno")
-            If Anno < minAnno Then
-                Anno = minAnno
-            ElseIf Anno > maxAnno Then
-                Anno = maxAnno
-            End If
-            Dim Riga As DataRow = Tabella.Rows.Find(Anno)
+            Dim Riga As DataRow = RigaAnno(DsStipendi.AliquotaContributiva, Anno)
             If Not IsNothing(Riga) Then Return Riga.Item(Tipo)
         Catch ex As Exception
             MostraErrore(ex, "Aliquota contributiva", "AliquotaContribuzione")
@@ -29,20 +21,22 @@ Module Vb_DsArc
     ''' </summary>
     Friend Function ImpMinimoPensione(ByVal Anno As Integer) As Decimal
         Try
-            Dim Tabella As DataTable = DsStipendi.PensioneMinima
-            Dim minAnno As Integer = Tabella.Rows(0).Item("Anno")
-            Dim maxAnno As Integer = Tabella.Rows(Tabella.Rows.Count - 1).Item("Anno")
-            If Anno < minAnno Then
-                Anno = minAnno
-            ElseIf Anno > maxAnno Then
-                Anno = maxAnno
-            End If
-            Dim Riga As DataRow = Tabella.Rows.Find(Anno)
+            Dim Riga As DataRow = RigaAnno(DsStipendi.PensioneMinima, Anno)
             If Not IsNothing(Riga) Then Return Riga.Item("ImportoMensile")
         Catch ex As Exception
             MostraErrore(ex, "Pensione minima", "ImpMinimoPensione")
         End Try
         Return 0
+    End Function
+
+    ''' <summary>
+    ''' The row of the year in a table keyed on Anno and sorted by it; a year outside the table
+    ''' takes the nearest year's row.
+    ''' </summary>
+    Private Function RigaAnno(Tabella As DataTable, Anno As Integer) As DataRow
+        Dim minAnno As Integer = Tabella.Rows(0).Item("Anno")
+        Dim maxAnno As Integer = Tabella.Rows(Tabella.Rows.Count - 1).Item("Anno")
+        Return Tabella.Rows.Find(Math.Min(Math.Max(Anno, minAnno), maxAnno))
     End Function
 
 End Module
