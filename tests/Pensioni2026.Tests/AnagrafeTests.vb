@@ -1,5 +1,3 @@
-Imports System.Globalization
-Imports System.Threading
 Imports Pensioni_2026
 
 Public Class AnagrafeTests
@@ -25,47 +23,35 @@ Public Class AnagrafeTests
     <Fact>
     Public Sub RecomputeShowsTheAgeServiceAndDatesOfTheEnteredEmployee()
         Programma.Avvia()
-        Dim Cultura As CultureInfo = Thread.CurrentThread.CurrentCulture
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("it-IT")
-        Try
-            Dim Frm As FrmAnagrafe = FormCompilato()
-            Messaggi.Raccogli(Sub() Frm.CmdCalcola.PerformClick())
+        Dim Frm As FrmAnagrafe = FormCompilato()
+        Messaggi.Raccogli(Sub() Frm.CmdCalcola.PerformClick())
 
-            Dim Possibilita = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.C_Possibilita
-            Assert.Equal("", Frm.EtiDatoErrore.Text)
-            Assert.Equal(#3/15/1960#, Vb_AvvioPensione.DatiAnagrafe.DataNascita)
-            Assert.Equal("01/09/2026", Frm.EtiDataPensione.Text)
-            Assert.Equal("66", Frm.EtiEtaAnniDataPensione.Text)
-            Assert.Equal("36", Frm.EtiDataCessazioneAnni.Text)
-            ' An empty label (a date not found) does not parse.
-            Assert.Equal(Possibilita.DataPensioneVecchiaia, Date.Parse(Frm.EtiDataPensioneVecchiaia.Text))
-            Assert.Equal(2027, Possibilita.DataPensioneVecchiaia.Year)
-            Assert.Equal(Possibilita.DataPensioneAnticipata, Date.Parse(Frm.EtiDataPensioneAnticipata.Text))
-            Frm.Close()
-        Finally
-            Thread.CurrentThread.CurrentCulture = Cultura
-        End Try
+        Dim Possibilita = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.C_Possibilita
+        Assert.Equal("", Frm.EtiDatoErrore.Text)
+        Assert.Equal(#3/15/1960#, Vb_AvvioPensione.DatiAnagrafe.DataNascita)
+        Assert.Equal("01/09/2026", Frm.EtiDataPensione.Text)
+        Assert.Equal("66", Frm.EtiEtaAnniDataPensione.Text)
+        Assert.Equal("36", Frm.EtiDataCessazioneAnni.Text)
+        ' An empty label (a date not found) does not parse.
+        Assert.Equal(Possibilita.DataPensioneVecchiaia, Date.Parse(Frm.EtiDataPensioneVecchiaia.Text))
+        Assert.Equal(2027, Possibilita.DataPensioneVecchiaia.Year)
+        Assert.Equal(Possibilita.DataPensioneAnticipata, Date.Parse(Frm.EtiDataPensioneAnticipata.Text))
+        Frm.Close()
     End Sub
 
     <Fact>
     Public Sub AnInvalidBirthDateShowsItsErrorInsteadOfTheResults()
         Programma.Avvia()
-        Dim Cultura As CultureInfo = Thread.CurrentThread.CurrentCulture
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("it-IT")
-        Try
-            Dim Frm As FrmAnagrafe = FormCompilato()
-            Messaggi.Raccogli(Sub() Frm.CmdCalcola.PerformClick())
-            Assert.NotEqual("", Frm.EtiDataPensioneVecchiaia.Text)
+        Dim Frm As FrmAnagrafe = FormCompilato()
+        Messaggi.Raccogli(Sub() Frm.CmdCalcola.PerformClick())
+        Assert.NotEqual("", Frm.EtiDataPensioneVecchiaia.Text)
 
-            Frm.MtxtDataNascita.Text = "31/02/1960"
-            Messaggi.Raccogli(Sub() Frm.CmdCalcola.PerformClick())
+        Frm.MtxtDataNascita.Text = "31/02/1960"
+        Messaggi.Raccogli(Sub() Frm.CmdCalcola.PerformClick())
 
-            Assert.Equal("La data di nascita sembra errata", Frm.EtiDatoErrore.Text)
-            Assert.Equal("", Frm.EtiDataPensioneVecchiaia.Text)
-            Assert.Equal("", Frm.EtiEtaAnniDataPensione.Text)
-            Frm.Close()
-        Finally
-            Thread.CurrentThread.CurrentCulture = Cultura
-        End Try
+        Assert.Equal("La data di nascita sembra errata", Frm.EtiDatoErrore.Text)
+        Assert.Equal("", Frm.EtiDataPensioneVecchiaia.Text)
+        Assert.Equal("", Frm.EtiEtaAnniDataPensione.Text)
+        Frm.Close()
     End Sub
 End Class
