@@ -79,6 +79,17 @@ Public Class CumuloTests
     End Sub
 
     <Fact>
+    Public Sub IlMontanteDegliAnniPrecedentiSiMoltiplicaPerLIndicePIL()
+        Dim F = Calcola({1995, 1996, 1997})
+        Dim Riga As DataRow = CType(F.GrdMontante.DataSource, DataTable).Select("Anno = 1996")(0)
+        ' The 1996 index, 1.062054, carries the montante of 1995 into 1996.
+        Assert.Equal(1.062054, CDbl(Riga("PIL")), 5)
+        Assert.True(CDec(Riga("MontanteAnniprecedenti")) > 0)
+        Assert.Equal(CDbl(Riga("MontanteAnniprecedenti")) * 1.062054, CDbl(Riga("MontanteContrRivalutato")), 0)
+        F.Close()
+    End Sub
+
+    <Fact>
     Public Sub UnPeriodoSenzaRigheLasciaVuoteLeEtichetteDellaSuaQuota()
         Dim F = Calcola({1994, 1995})
         For Each Etichetta In {F.EtiAnniMisura92, F.EtiPercRet_Quota_A, F.EtiImpMensileQuotaA, F.EtiMensQuotaA,

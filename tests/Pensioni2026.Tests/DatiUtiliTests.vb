@@ -1,0 +1,120 @@
+Imports Pensioni_2026
+
+''' <summary>
+''' The service and age calculations, through DatiAnagrafe filled as the anagrafe form fills it: a
+''' man born on 15/03/1960, hired on 01/09/1985, retiring in September 2026.
+''' </summary>
+Public Class DatiUtiliTests
+
+    Private Shared Function Compila(Optional DataNascita As String = "15/03/1960", Optional Assunzione As String = "01/09/1985") As ClsAnagrafe
+        Programma.Avvia()
+        Dim D As ClsAnagrafe = Vb_AvvioPensione.DatiAnagrafe
+        D.Sesso = "M"
+        D.DataNascitaP = DataNascita
+        D.DataImmissioneGiuridicaP = Assunzione
+        D.DataImmissioneEconomicaP = Assunzione
+        D.FlagDataCessazioneFornita = False
+        D.AnnoPensione = "2026"
+        D.MesePensione = "9"
+        D.CkPartTimeP = False
+        Return D
+    End Function
+
+    <Fact>
+    Public Sub RicalcolaGivesTheAgeTheServiceByBandAndTheKindOfCalculation()
+        Dim D = Compila()
+        Dim Calcolo = D.C_DatiUtili_Calcolo
+        Assert.True(Calcolo.Ricalcola())
+
+        Assert.Equal(#8/31/2026#, D.DataCessazioneLavoro)
+        Assert.Equal({66, 5, 16}, {D.EtaAnniDataPensione, D.EtaMesiDataPensione, D.EtaGiorniDataPensione})
+
+        ' 360-day years: 01/09/1985 to 31/12/1992 is 7 years 4 months, then each band in full.
+        With Calcolo.C_Servizi.C_Totale
+            Assert.Equal({2640, 720, 360, 720, 5040, 5280}, {.GiorniTot_IN_92, .GiorniTot_93_94, .GiorniTot_95_95, .GiorniTot_96_97, .GiorniTot_98_11, .GiorniTot_12_FI})
+        End With
+        Assert.Equal({41, 0, 0}, {Calcolo.AnniPensione_DataPensione, Calcolo.MesiPensione_DataPensione, Calcolo.GiorniPensione_DataPensione})
+        With Calcolo.C_Misura
+            Assert.Equal({7, 4, 10, 4, 26, 4}, {.Fine92Anni, .Fine92Mesi, .Fine95Anni, .Fine95Mesi, .Fine2011Anni, .Fine2011Mesi})
+        End With
+
+        ' Fewer than 18 years by 1995: mixed, contributory from 1996.
+        Assert.Equal("M", Calcolo.CodiceTipoCalcoloPensione)
+        Assert.Equal(368, Calcolo.MesiDa92)
+        Assert.Equal(#1/1/1996#, Calcolo.DataInizioContributivo)
+        Assert.Equal(#12/31/1995#, Calcolo.DataFineRetributivo)
+        ' 88 months by 1992 at 7/36; by 1995 the 12 months of 1995 at 1/6 more.
+        Assert.Equal(17.1111, CDbl(Calcolo.PercPensRet92), 3)
+        Assert.Equal(23.7778, CDbl(Calcolo.PercFineRetributivo), 3)
+        ' 67 years and 1 month in 2027.
+        Assert.Equal(#4/15/2027#, Calcolo.C_Possibilita.DataPensioneVecchiaia)
+    End Sub
+
+    <Fact>
+    Public Sub APreRoleSlotAddsToTheServiceBeforeTheRole()
+        Dim D = Compila()
+        D.C_TabValori.Anni(2) = 2
+        D.C_TabValori.Mesi(2) = 3
+        Dim Calcolo = D.C_DatiUtili_Calcolo
+        Assert.True(Calcolo.Ricalcola())
+        Assert.Equal({43, 3}, {Calcolo.AnniPensione_DataPensione, Calcolo.MesiPensione_DataPensione})
+        Assert.Equal({9, 7}, {Calcolo.C_Misura.Fine92Anni, Calcolo.C_Misura.Fine92Mesi})
+    End Sub
+
+    <Fact>
+    Public Sub AnInvalidBirthDateStopsTheCalculation()
+        Dim D = Compila("31/02/1960")
+        Assert.Equal(D.DataErrata, D.DataNascita)
+        Assert.False(D.C_DatiUtili_Calcolo.Ricalcola())
+    End Sub
+
+    <Fact>
+    Public Sub APeriodIsSplitIntoTheLegalBands()
+        Dim Periodo As New Cls_DatiUtili_FunzioniCalcolo
+        Dim Anni As Integer = 10, Mesi As Integer = 0, Giorni As Integer = 0
+        Periodo.CalcolaPeriodiDaGiornitot(#9/1/1990#, Anni, Mesi, Giorni)
+        With Periodo
+            Assert.Equal({840, 720, 360, 720, 960, 0}, {.GiorniTot_IN_92, .GiorniTot_93_94, .GiorniTot_95_95, .GiorniTot_96_97, .GiorniTot_98_11, .GiorniTot_12_FI})
+        End With
+    End Sub
+
+    <Fact>
+    Public Sub TheHireDateIsTheStartOfTheRole()
+        Dim D = Compila()
+        Assert.Equal(#9/1/1985#, D.C_TabValori.Ruolo)
+        Assert.Equal(#9/1/1985#, D.C_TabValori.DataInizioRuolo)
+        Assert.Equal(#9/1/1985#, D.C_TabValori.DataImmissioneEconomica)
+    End Sub
+
+    <Fact>
+    Public Sub SeveranceDatesFollowTheHireYear()
+        Dim D = Compila(Assunzione:="15/09/2003")
+        D.C_DateTFS_TFR.DataCessazioneLavoro = D.DataCessazioneLavoro
+        Assert.Equal(#9/15/2003#, D.C_DateTFS_TFR.DataInizioTFR)
+        Assert.Equal(#8/31/2026#, D.C_DateTFS_TFR.DataCalcoloTFR)
+
+        D = Compila()
+        D.C_DateTFS_TFR.DataCessazioneLavoro = D.DataCessazioneLavoro
+        Assert.Equal(#1/1/1900#, D.C_DateTFS_TFR.DataInizioTFR)
+        Assert.Equal(#8/31/2026#, D.C_DateTFS_TFR.DataCalcoloTFS)
+    End Sub
+
+    <Fact>
+    Public Sub AnAgeAtALaterDateNeedsNoCessationDate()
+        Dim Eta As New VbClassiPensione.ClsEta
+        Eta.DataNascitaP(False) = #3/15/1960#
+        Eta.DataSuccessivaP = #3/16/2030#
+        Assert.True(Eta.FlagCalcoloSucc)
+        Assert.Equal({70, 0, 0}, {CInt(Eta.Anni), CInt(Eta.Mesi), CInt(Eta.Giorni)})
+    End Sub
+
+    <Fact>
+    Public Sub AnInvalidPensionDateDropsTheOldCessationDate()
+        Dim D = Compila()
+        Assert.Equal(#8/31/2026#, D.DataCessazioneCalcolata)
+        D.AnnoPensione = "1980"
+        Assert.Equal(D.DataErrata, D.DataPensione)
+        Assert.Equal(D.DataErrata, D.DataCessazioneCalcolata)
+        Assert.Equal(D.DataErrata, D.DataCessazioneLavoro)
+    End Sub
+End Class
