@@ -51,6 +51,29 @@ Public Class DatiUtiliTests
     End Sub
 
     <Fact>
+    Public Sub PartTimeYearsOfTheRoleReduceTheEarningsBasedService()
+        Dim D = Compila()
+        D.CodiceDipende = "PROVA"
+        D.CkPartTimeP = True
+        ' Two of the role's years at half the hours, before 1995.
+        With Vb_AvvioPensione.DsArcPensDip.ServiziRuolo
+            .Clear()
+            .Rows.Add("PROVA", 101, #9/1/1985#, 8, 18, 18, 0, 0)
+            .Rows.Add("PROVA", 1, #9/1/1990#, 8, 18, 9, 0, 0)
+            .Rows.Add("PROVA", 1, #9/1/1992#, 8, 18, 18, 0, 0)
+        End With
+        Dim Calcolo = D.C_DatiUtili_Calcolo
+        Try
+            Assert.True(Calcolo.Ricalcola())
+            Assert.Equal({1, 0}, {Calcolo.AnniPartTime, Calcolo.MesiPartTime})
+            ' The measure loses that year by 2011 and at the end of work: 26/4 and 41/0 without it.
+            Assert.Equal({25, 4, 40, 0}, {Calcolo.C_Misura.Fine2011Anni, Calcolo.C_Misura.Fine2011Mesi, Calcolo.C_Misura.DataCessazioneAnni, Calcolo.C_Misura.DataCessazioneMesi})
+        Finally
+            Vb_AvvioPensione.DsArcPensDip.ServiziRuolo.Clear()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub APreRoleSlotAddsToTheServiceBeforeTheRole()
         Dim D = Compila()
         D.C_TabValori.Anni(2) = 2
