@@ -33,22 +33,6 @@ Public Class CumuloTests
         Scrivi(F.TxtImportoEmolumenti, Importo.ToString)
     End Sub
 
-    ''' <summary>Runs Azione, answering every message box with Risposta.</summary>
-    Private Shared Sub Rispondi(Risposta As DialogResult, Azione As Action)
-        Dim Orologio As New Timer With {.Interval = 50}
-        AddHandler Orologio.Tick, Sub()
-                                      For Each Finestra As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                          If Finestra.Modal AndAlso Finestra.GetType().Name = "MessageBoxForm" Then Finestra.DialogResult = Risposta
-                                      Next
-                                  End Sub
-        Orologio.Start()
-        Try
-            Azione()
-        Finally
-            Orologio.Stop()
-        End Try
-    End Sub
-
     Private Shared Function Calcola(Anni As Integer()) As FrmCumulo
         NuovaCartella()
         Dim F = ApriCumulo()
@@ -131,9 +115,9 @@ Public Class CumuloTests
         Assert.Equal({"1990", "1995", "2000"}, G.GrdImporti.Rows.Cast(Of DataGridViewRow).Select(Function(R) R.Cells(0).Value.ToString))
         Messaggi.Raccogli(Sub() G.CmdElimina.PerformClick())
         Assert.Equal(3, G.GrdImporti.Rows.Count)
-        Rispondi(DialogResult.OK, Sub() G.CmdElimina.PerformClick())
+        Messaggi.Raccogli(Sub() G.CmdElimina.PerformClick(), DialogResult.OK)
         Assert.Equal(2, G.GrdImporti.Rows.Count)
-        Rispondi(DialogResult.Yes, Sub() G.CmdAzzera.PerformClick())
+        Messaggi.Raccogli(Sub() G.CmdAzzera.PerformClick(), DialogResult.Yes)
         Assert.Equal(0, G.GrdImporti.Rows.Count)
         G.Close()
     End Sub

@@ -6,10 +6,12 @@
 Friend Module Messaggi
     Private WithEvents Orologio As New Timer With {.Interval = 50}
     Friend Testi As New List(Of String)
+    Private Risposta As DialogResult
 
-    ''' <summary>Runs Azione, answering every message box it shows; returns their texts.</summary>
-    Friend Function Raccogli(Azione As Action) As List(Of String)
+    ''' <summary>Runs Azione, answering every message box it shows with Risposta (Cancel unless given); returns their texts.</summary>
+    Friend Function Raccogli(Azione As Action, Optional Risposta As DialogResult = DialogResult.Cancel) As List(Of String)
         Testi = New List(Of String)
+        Messaggi.Risposta = Risposta
         Orologio.Start()
         Try
             Azione()
@@ -24,7 +26,7 @@ Friend Module Messaggi
             If Finestra.Modal AndAlso Finestra.GetType().Name = "MessageBoxForm" Then
                 Dim Campo = Finestra.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Testi.Add(Campo?.GetValue(Finestra) & " " & Finestra.Text)
-                Finestra.Close()
+                Finestra.DialogResult = Risposta
             End If
         Next
     End Sub
