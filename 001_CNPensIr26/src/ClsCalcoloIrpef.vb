@@ -5,7 +5,7 @@
 ''' </summary>
 Public Class ClsCalcoloIrpef
     Public MessaggioErrore As String = ""
-    Public ValoreErrato As Integer = -1
+    Private ValoreErrato As Integer = -1
     Public DataCalcolo As Date
     Public ImponibileLordo As Decimal
     Public DatoConiuge As Integer
@@ -14,7 +14,7 @@ Public Class ClsCalcoloIrpef
     Public NumeroAltriFam As Integer
     ''' <summary>"Pens" for a pensioner, anything else for an employee.</summary>
     Public CodiceTipoLavoro As String = "Pens"
-    Public PercMax As Single
+    Private PercMax As Single
     Public ImpIrpefLordo As Decimal
     Public ImpIrpefNetto As Decimal
     Public DetLavDip_Pens As Decimal
