@@ -33,7 +33,7 @@ End Class
 
 ''' <summary>
 ''' The monthly salaries. Rows must be added in Anno, Mese order: the calculation takes Rows(0) as
-''' the first month.
+''' the first month. An amount left blank is 0.
 ''' </summary>
 Friend Class ClsDsRiepilogoStipendi
     Inherits DataSet
@@ -46,7 +46,7 @@ Friend Class ClsDsRiepilogoStipendi
             .Add("Mese", GetType(Int16))
             For Each NomeImporto As String In {"Stipendio", "StipendioBase", "Aumento", "Vacanza", "AdPersonam", "Contingenza", "Totale",
                                                "CompensoAggiuntivo", "Maggiore", "TotaleEffettivo", "ContingenzaEffettiva", "MaggioreEffettivo"}
-                .Add(NomeImporto, GetType(Decimal))
+                .Add(NomeImporto, GetType(Decimal)).DefaultValue = 0D
             Next
         End With
     End Sub
