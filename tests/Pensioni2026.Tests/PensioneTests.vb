@@ -28,8 +28,11 @@ Public Class PensioneTests
         Vb_AvvioPensione.FlagCalcolaPensione = 0
     End Sub
 
-    ''' <summary>Monthly salaries from January of DaAnno to August of AAnno, the month before the pension.</summary>
-    Private Shared Sub Stipendi(DaAnno As Integer, AAnno As Integer)
+    ''' <summary>
+    ''' Monthly salaries from January of DaAnno to August of AAnno, the month before the pension;
+    ''' with SoloTotale the other amounts are left blank, as the anagrafe grid leaves them.
+    ''' </summary>
+    Private Shared Sub Stipendi(DaAnno As Integer, AAnno As Integer, Optional SoloTotale As Boolean = False)
         Dim Tabella As DataTable = Vb_AvvioPensione.DsRiepilogoStipendi.ImportiStipendiMensili
         Tabella.Clear()
         For Anno As Integer = DaAnno To AAnno
@@ -37,6 +40,9 @@ Public Class PensioneTests
                 Dim Riga As DataRow = Tabella.NewRow
                 Riga("Anno") = Anno
                 Riga("Mese") = Mese
+                Riga("Totale") = 2500D
+                Tabella.Rows.Add(Riga)
+                If SoloTotale Then Continue For
                 For Each Colonna As String In {"Stipendio", "StipendioBase"}
                     Riga(Colonna) = 2300D
                 Next
@@ -44,11 +50,9 @@ Public Class PensioneTests
                     Riga(Colonna) = 0D
                 Next
                 Riga("Vacanza") = 200D
-                Riga("Totale") = 2500D
                 Riga("TotaleEffettivo") = 2500D
                 Riga("Maggiore") = 450D
                 Riga("MaggioreEffettivo") = 450D
-                Tabella.Rows.Add(Riga)
             Next
         Next
     End Sub
@@ -91,6 +95,15 @@ Public Class PensioneTests
         Assert.Equal(Riga("TipoPensione").ToString, Resoconti.EtiTipoPensione.Text)
         Assert.Equal(CDbl(Riga("ImpPensioneNetta")).ToString("N2"), Resoconti.EtiImpPensioneNetta.Text)
         Assert.Equal(CDbl(QuotaA).ToString("N2"), Resoconti.EtiImpPensQuotaA.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AmountsLeftBlankCountAsZero()
+        Persona(#10/10/1958#, #10/10/1985#, 2026)
+        Stipendi(1993, 2026, SoloTotale:=True)
+
+        Assert.Empty(Messaggi.Raccogli(Sub() Pensioni_2026.My.MyProject.Forms.FrmResoconti.CalcolaPensione()))
+        Assert.Equal(1, Vb_AvvioPensione.FlagCalcolaPensione)
     End Sub
 
     <Fact>
