@@ -48,7 +48,7 @@ Public Module ClsCNPensIr
             End If
             Dim Scaglione As DataRow = Scaglioni(0)
             PercMax = Scaglione.Item("Percentuale")
-            Return Scaglione.Item("ImpostaMassima") + (Importo - Scaglione.Item("ImportoIniziale")) * Scaglione.Item("Percentuale") / 100
+            Return Scaglione.Item("ImpostaMassima") + (Importo - Scaglione.Item("ImportoIniziale")) * CDec(Scaglione.Item("Percentuale")) / 100
         Catch ex As Exception
             MessaggioErrore = ex.Message
             Return ValoreErrato
