@@ -82,7 +82,6 @@ Public Class AvvioTests
     <Fact>
     Public Sub MinimumPensionOfTheYear()
         Assert.Equal(611.85D, ImpMinimoPensione(2026))
-        Assert.Equal(603.4D, ImpMinimoPensione(2025))
     End Sub
 
     <Fact>

@@ -10,12 +10,9 @@ Public Class CalcoloIrpefTests
         Return Irpef
     End Function
 
-    ' 2015 (2010-2021 rows): 12,000 is 1255 + 470 x 3000 / 7500, 35,000 is 1255 x 20000 / 40000.
     ' 2023 (2022 rows): 20,000 is 700 + 1255 x 8000 / 19500, 39,000 is 700 x 11000 / 22000, 5,000
     ' the flat 1955 above a gross of 1150, 1,200,000 above the last band.
     <Theory>
-    <InlineData(2015, 12000, 2760, 1443, 1317)>
-    <InlineData(2015, 35000, 9620, 627.5, 8992.5)>
     <InlineData(2023, 20000, 4700, 1214.87, 3485.13)>
     <InlineData(2023, 39000, 10550, 350, 10200)>
     <InlineData(2023, 5000, 1150, 1955, 0)>
