@@ -73,13 +73,21 @@ Module Vb_AvvioPensione
             CaricaAnniScolastici()
 
             CAV_CalcoloTasse_Dll = New CNPensIr_26.ClsCalcoloIrpef
-            DatiAnagrafe = New ClsAnagrafe
-            DatiAnagrafe.TabRequisitiPensioneVecchiaia = DsArchivi.RequisitiPensioneVecchiaia
-            DatiAnagrafe.DatiIniziali()
+            NuovaAnagrafe()
             CAV_CalcoloPensione = New ClsCalcolo_Pensione
         Catch ex As Exception
             MostraErrore(ex, "Avvio del programma", "CaricaDatiAvvio")
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' A new employee with the initial data; the old-age requirements go in first, as DatiIniziali
+    ''' hands them on to the age calculation.
+    ''' </summary>
+    Friend Sub NuovaAnagrafe()
+        DatiAnagrafe = New ClsAnagrafe
+        DatiAnagrafe.TabRequisitiPensioneVecchiaia = DsArchivi.RequisitiPensioneVecchiaia
+        DatiAnagrafe.DatiIniziali()
     End Sub
 
 #Region "Tabelle di riferimento"

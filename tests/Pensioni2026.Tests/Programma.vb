@@ -13,9 +13,7 @@ Friend Module Programma
             Avviato = True
         End If
         ' Each test starts from a new employee, as the start-up routine makes it.
-        Pensioni_2026.Vb_AvvioPensione.DatiAnagrafe = New Pensioni_2026.ClsAnagrafe With {
-            .TabRequisitiPensioneVecchiaia = Pensioni_2026.Vb_AvvioPensione.DsArchivi.RequisitiPensioneVecchiaia}
-        Pensioni_2026.Vb_AvvioPensione.DatiAnagrafe.DatiIniziali()
+        Pensioni_2026.Vb_AvvioPensione.NuovaAnagrafe()
         Pensioni_2026.Vb_AvvioPensione.FlagCalcolaPensione = 0
     End Sub
 End Module
