@@ -283,19 +283,22 @@ Partial Public Class FrmCumulo
     End Sub
 
     Private Sub MtxtSettimaneDiritto_TextChanged(sender As Object, e As EventArgs) Handles MtxtSettimaneDiritto.TextChanged
-        Dim Anni, Mesi, Giorni As Integer
-        DividiSettimane(Val(MtxtSettimaneDiritto.Text), Anni, Mesi, Giorni)
-        AggiornaEtichetta(Anni, EtiAnniDiritto)
-        AggiornaEtichetta(Mesi, EtiMesiDiritto)
-        AggiornaEtichetta(Giorni, EtiGiorniDiritto)
+        MostraSettimane(MtxtSettimaneDiritto.Text, EtiAnniDiritto, EtiMesiDiritto, EtiGiorniDiritto)
     End Sub
 
     Private Sub MtxtSettimaneMisura_Leave(sender As Object, e As EventArgs) Handles MtxtSettimaneMisura.Leave
+        MostraSettimane(MtxtSettimaneMisura.Text, EtiAnniMisura, EtiMesiMisura, EtiGiorniMisura)
+    End Sub
+
+    ''' <summary>
+    ''' The weeks typed, shown as years, months and days.
+    ''' </summary>
+    Private Sub MostraSettimane(Settimane As String, EtiAnni As Label, EtiMesi As Label, EtiGiorni As Label)
         Dim Anni, Mesi, Giorni As Integer
-        DividiSettimane(Val(MtxtSettimaneMisura.Text), Anni, Mesi, Giorni)
-        AggiornaEtichetta(Anni, EtiAnniMisura)
-        AggiornaEtichetta(Mesi, EtiMesiMisura)
-        AggiornaEtichetta(Giorni, EtiGiorniMisura)
+        DividiSettimane(Val(Settimane), Anni, Mesi, Giorni)
+        AggiornaEtichetta(Anni, EtiAnni)
+        AggiornaEtichetta(Mesi, EtiMesi)
+        AggiornaEtichetta(Giorni, EtiGiorni)
     End Sub
 
     ''' <summary>
