@@ -10,9 +10,22 @@ Partial Public Class FrmCumulo
         TestoCorrente = CStr(CType(sender, BindingManagerBase).Current)
     End Sub
 
-    Private Sub EldazaBdsImporti_CurrentItemChanged(sender As Object, e As EventArgs)
+    ''' <summary>
+    ''' Under Mono the grid shows a second, blank row when a new row is committed, a removal leaves
+    ''' the grid and the entry fields on different rows, and the fields keep their values when no
+    ''' row is left: the grid is bound again, the position set back, the fields emptied.
+    ''' </summary>
+    Private Sub BdsImporti_ListChanged(sender As Object, e As System.ComponentModel.ListChangedEventArgs)
         Try
-
+            If e.ListChangedType = System.ComponentModel.ListChangedType.ItemAdded AndAlso Not BdsImporti(e.NewIndex).IsNew Then BdsImporti.ResetBindings(False)
+            ' Mono moves past the row that takes the removed one's place, where the grid stays.
+            If e.ListChangedType = System.ComponentModel.ListChangedType.ItemDeleted Then BdsImporti.Position = e.NewIndex
+            If BdsImporti.Count > 0 Then Exit Sub
+            DbcTipoContribuzione.SelectedIndex = -1
+            For Each Campo As Control In {MtxtAnno, MtxtSettimaneDiritto, MtxtSettimaneMisura, TxtImportoEmolumenti, TxtTipoValuta, DbcTipoContribuzione, EtiAliquotaContribuzione}
+                Campo.Text = ""
+            Next
+            CkUsa18Perc.Checked = False
         Catch ex As Exception
             MostraErrore(ex, "Cambia Posizione", "")
 

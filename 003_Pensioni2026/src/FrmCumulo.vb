@@ -139,6 +139,7 @@ Partial Public Class FrmCumulo
 
             BdsImporti = New BindingSource(DsCumulo, "_tabellaImportiCumulo")
             BdsImporti.Filter = "CodiceDipende = '" & Replace(CodiceDip, "'", "''") & "'"
+            AddHandler BdsImporti.ListChanged, AddressOf BdsImporti_ListChanged
 
             GrdImporti.AutoGenerateColumns = False
             GrdImporti.DataSource = BdsImporti

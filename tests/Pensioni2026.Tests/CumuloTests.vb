@@ -100,25 +100,40 @@ Public Class CumuloTests
     End Sub
 
     <Fact>
-    Public Sub SalvaERiapriRidaLeRighe_EliminaEAzzeraLeTolgono()
+    Public Sub SalvaERiapriRidaLeRigheEIlTipo_EliminaEAzzeraLeTolgono()
         NuovaCartella()
         Dim F = ApriCumulo()
-        Messaggi.Raccogli(Sub()
-                              For Each Anno In {1990, 1995, 2000}
-                                  AggiungiAnno(F, Anno, 52, 20000)
-                              Next
-                              F.CmdSalva.PerformClick()
-                          End Sub)
+        Dim Testi = Messaggi.Raccogli(Sub()
+                                          For Each Anno In {1990, 1995, 2000}
+                                              AggiungiAnno(F, Anno, 52, 20000)
+                                              Scrivi(F.DbcTipoContribuzione, If(Anno = 1995, "Solo diritto", "Effettiva"))
+                                          Next
+                                          Scrivi(F.TxtTipoValuta, "L")
+                                          F.CmdSalva.PerformClick()
+                                          F.CmdCalcola.PerformClick()
+                                      End Sub)
+        Assert.Empty(Testi)
+        Assert.Equal(3, F.GrdImporti.Rows.Count)
+        Assert.Equal("156", F.EtiSettimaneTotDiritto.Text)
+        Assert.Equal("104", F.EtiSettimaneTotUtili.Text)
+        Dim Totale = F.EtiMensTot.Text
         F.Close()
 
         Dim G = ApriCumulo()
-        Assert.Equal({"1990", "1995", "2000"}, G.GrdImporti.Rows.Cast(Of DataGridViewRow).Select(Function(R) R.Cells(0).Value.ToString))
+        Dim Righe = G.GrdImporti.Rows.Cast(Of DataGridViewRow)
+        Assert.Equal({"1990", "1995", "2000"}, Righe.Select(Function(R) R.Cells(0).Value.ToString))
+        Assert.Equal({"1", "0", "1"}, Righe.Select(Function(R) R.Cells(G.TipoContribuzione.Index).Value.ToString))
+        Assert.Empty(Messaggi.Raccogli(Sub() G.CmdCalcola.PerformClick()))
+        Assert.Equal(Totale, G.EtiMensTot.Text)
         Messaggi.Raccogli(Sub() G.CmdElimina.PerformClick())
         Assert.Equal(3, G.GrdImporti.Rows.Count)
         Messaggi.Raccogli(Sub() G.CmdElimina.PerformClick(), DialogResult.OK)
         Assert.Equal(2, G.GrdImporti.Rows.Count)
+        ' The entry fields show the row that the grid shows as current.
+        Assert.Equal(G.GrdImporti.CurrentRow.Cells(0).Value.ToString, G.MtxtAnno.Text)
         Messaggi.Raccogli(Sub() G.CmdAzzera.PerformClick(), DialogResult.Yes)
         Assert.Equal(0, G.GrdImporti.Rows.Count)
+        Assert.Equal("", G.MtxtAnno.Text)
         G.Close()
     End Sub
 End Class
