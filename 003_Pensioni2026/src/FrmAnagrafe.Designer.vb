@@ -34,6 +34,8 @@ Partial Class FrmAnagrafe
         Me.ValidoBuonuscita = New System.Windows.Forms.DataGridViewCheckBoxColumn()
         Me.TabStipendi = New System.Windows.Forms.TabPage()
         Me.GrdStipendi = New System.Windows.Forms.DataGridView()
+        Me.CmdNuovoStipendio = New System.Windows.Forms.Button()
+        Me.CmdEliminaStipendio = New System.Windows.Forms.Button()
         Me.TabRisultati = New System.Windows.Forms.TabPage()
         Me.CmdCalcola = New System.Windows.Forms.Button()
         Me.CmdChiudi = New System.Windows.Forms.Button()
@@ -831,6 +833,8 @@ Partial Class FrmAnagrafe
         'TabStipendi
         '
         Me.TabStipendi.Controls.Add(Me.GrdStipendi)
+        Me.TabStipendi.Controls.Add(Me.CmdNuovoStipendio)
+        Me.TabStipendi.Controls.Add(Me.CmdEliminaStipendio)
         Me.TabStipendi.Location = New System.Drawing.Point(4, 24)
         Me.TabStipendi.Name = "TabStipendi"
         Me.TabStipendi.Padding = New System.Windows.Forms.Padding(3)
@@ -841,14 +845,36 @@ Partial Class FrmAnagrafe
         '
         'GrdStipendi
         '
+        Me.GrdStipendi.AllowUserToAddRows = False
+        Me.GrdStipendi.AllowUserToDeleteRows = False
         Me.GrdStipendi.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
         Me.GrdStipendi.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.GrdStipendi.Location = New System.Drawing.Point(6, 6)
         Me.GrdStipendi.Name = "GrdStipendi"
-        Me.GrdStipendi.Size = New System.Drawing.Size(940, 400)
+        Me.GrdStipendi.Size = New System.Drawing.Size(940, 366)
         Me.GrdStipendi.TabIndex = 0
+        '
+        'CmdNuovoStipendio
+        '
+        Me.CmdNuovoStipendio.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.CmdNuovoStipendio.Location = New System.Drawing.Point(6, 378)
+        Me.CmdNuovoStipendio.Name = "CmdNuovoStipendio"
+        Me.CmdNuovoStipendio.Size = New System.Drawing.Size(90, 28)
+        Me.CmdNuovoStipendio.TabIndex = 1
+        Me.CmdNuovoStipendio.Text = "&Nuovo"
+        Me.CmdNuovoStipendio.UseVisualStyleBackColor = True
+        '
+        'CmdEliminaStipendio
+        '
+        Me.CmdEliminaStipendio.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.CmdEliminaStipendio.Location = New System.Drawing.Point(102, 378)
+        Me.CmdEliminaStipendio.Name = "CmdEliminaStipendio"
+        Me.CmdEliminaStipendio.Size = New System.Drawing.Size(90, 28)
+        Me.CmdEliminaStipendio.TabIndex = 2
+        Me.CmdEliminaStipendio.Text = "&Elimina"
+        Me.CmdEliminaStipendio.UseVisualStyleBackColor = True
         '
         'TabRisultati
         '
@@ -1535,6 +1561,8 @@ Partial Class FrmAnagrafe
     Friend WithEvents ValidoBuonuscita As System.Windows.Forms.DataGridViewCheckBoxColumn
     Friend WithEvents TabStipendi As System.Windows.Forms.TabPage
     Friend WithEvents GrdStipendi As System.Windows.Forms.DataGridView
+    Friend WithEvents CmdNuovoStipendio As System.Windows.Forms.Button
+    Friend WithEvents CmdEliminaStipendio As System.Windows.Forms.Button
     Friend WithEvents TabRisultati As System.Windows.Forms.TabPage
     Friend WithEvents CmdCalcola As System.Windows.Forms.Button
     Friend WithEvents CmdChiudi As System.Windows.Forms.Button

@@ -38,7 +38,10 @@ Public Class FrmAnagrafe
             DbcTipoPensione.DisplayMember = "NomeTipoPensione"
             DbcTipoPensione.ValueMember = "CodiceTipoPensione"
 
-            GrdStipendi.DataSource = Vb_AvvioPensione.DsRiepilogoStipendi.ImportiStipendiMensili
+            ' Unbound, as GrdServizi: a column for each column of the monthly salaries.
+            For Each Colonna As DataColumn In Vb_AvvioPensione.DsRiepilogoStipendi.ImportiStipendiMensili.Columns
+                GrdStipendi.Columns.Add(Colonna.ColumnName, Colonna.ColumnName)
+            Next
 
             MostraDatiAnagrafe()
         Catch ex As Exception
@@ -97,6 +100,11 @@ Public Class FrmAnagrafe
             Next
             GrdServizi.Rows(0).ReadOnly = True
         End With
+
+        GrdStipendi.Rows.Clear()
+        For Each Riga As DataRow In Vb_AvvioPensione.DsRiepilogoStipendi.ImportiStipendiMensili.Rows
+            GrdStipendi.Rows.Add(Riga.ItemArray)
+        Next
     End Sub
 
     ''' <summary>
@@ -153,6 +161,50 @@ Public Class FrmAnagrafe
             Next
         End With
         Vb_AvvioPensione.CodiceRegione = CInt(DbcRegione.SelectedValue)
+
+        ' The calculation takes the first row as the first month, so the rows go in Anno, Mese
+        ' order; an amount left blank keeps the column's 0.
+        With Vb_AvvioPensione.DsRiepilogoStipendi.ImportiStipendiMensili
+            .Clear()
+            For Each Riga As DataGridViewRow In GrdStipendi.Rows.Cast(Of DataGridViewRow).OrderBy(Function(R) CInt(R.Cells("Anno").Value) * 12 + CInt(R.Cells("Mese").Value))
+                Dim NuovaRiga As DataRow = .NewRow
+                For Each Cella As DataGridViewCell In Riga.Cells
+                    If Cella.Value & "" <> "" Then NuovaRiga(Cella.ColumnIndex) = CDec(Cella.Value)
+                Next
+                .Rows.Add(NuovaRiga)
+            Next
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Adds the month after the last row, or the month of the economic hiring when there is none.
+    ''' </summary>
+    Private Sub CmdNuovoStipendio_Click(sender As Object, e As EventArgs) Handles CmdNuovoStipendio.Click
+        Try
+            Dim Mese As Date
+            If GrdStipendi.Rows.Count = 0 Then
+                Mese = CDate(MtxtDataImmissioneEconomica.Text)
+            Else
+                With GrdStipendi.Rows(GrdStipendi.Rows.Count - 1)
+                    Mese = DateSerial(CInt(.Cells("Anno").Value), CInt(.Cells("Mese").Value) + 1, 1)
+                End With
+            End If
+            GrdStipendi.Rows.Add(Mese.Year, Mese.Month)
+            GrdStipendi.CurrentCell = GrdStipendi.Rows(GrdStipendi.Rows.Count - 1).Cells("Stipendio")
+            GrdStipendi.Focus()
+        Catch ex As Exception
+            MostraErrore(ex, "Anagrafe", "Nuovo stipendio")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Removes the rows of the selected cells: a row selected by its header is not the current one
+    ''' under Mono.
+    ''' </summary>
+    Private Sub CmdEliminaStipendio_Click(sender As Object, e As EventArgs) Handles CmdEliminaStipendio.Click
+        For Each Riga As DataGridViewRow In GrdStipendi.SelectedCells.Cast(Of DataGridViewCell).Select(Function(Cella) Cella.OwningRow).Distinct.ToList
+            GrdStipendi.Rows.Remove(Riga)
+        Next
     End Sub
 
     ''' <summary>

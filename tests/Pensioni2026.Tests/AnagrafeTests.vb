@@ -54,4 +54,43 @@ Public Class AnagrafeTests
         Assert.Equal("", Frm.EtiEtaAnniDataPensione.Text)
         Frm.Close()
     End Sub
+
+    <Fact>
+    Public Sub MonthlySalariesEnteredWithNuovoReachThePensionInOrder()
+        Programma.Avvia()
+        Dim Frm As FrmAnagrafe = FormCompilato()
+        Frm.DbcRegione.SelectedIndex = 0
+        Frm.TabDatiAnagrafe.SelectedTab = Frm.TabStipendi
+        ' The first row is the month of the economic hiring; its year and month are typed over.
+        Frm.CmdNuovoStipendio.PerformClick()
+        Assert.Equal({"1990", "9"}, {Frm.GrdStipendi.Rows(0).Cells("Anno").Value.ToString, Frm.GrdStipendi.Rows(0).Cells("Mese").Value.ToString})
+        Frm.GrdStipendi.Rows(0).Cells("Anno").Value = "1996"
+        Frm.GrdStipendi.Rows(0).Cells("Mese").Value = "1"
+        ' Then every month to August 2026, the month before the pension.
+        Do While Frm.GrdStipendi.Rows.Count < 368
+            Frm.CmdNuovoStipendio.PerformClick()
+        Loop
+        Assert.Equal("8", Frm.GrdStipendi.Rows(367).Cells("Mese").Value.ToString)
+        ' A wrong row is removed and entered again as the last one.
+        Frm.GrdStipendi.CurrentCell = Frm.GrdStipendi.Rows(5).Cells("Totale")
+        Frm.CmdEliminaStipendio.PerformClick()
+        Frm.CmdNuovoStipendio.PerformClick()
+        Frm.GrdStipendi.Rows(367).Cells("Anno").Value = "1996"
+        Frm.GrdStipendi.Rows(367).Cells("Mese").Value = "6"
+        For Each Riga As DataGridViewRow In Frm.GrdStipendi.Rows
+            Riga.Cells("Stipendio").Value = "2.300,00"
+            Riga.Cells("Totale").Value = "2500"
+        Next
+        Messaggi.Raccogli(Sub() Frm.CmdCalcola.PerformClick())
+
+        Dim Tabella As DataTable = Vb_AvvioPensione.DsRiepilogoStipendi.ImportiStipendiMensili
+        Assert.Equal(368, Tabella.Rows.Count)
+        Assert.Equal({1996, 6, 2300}, {CInt(Tabella.Rows(5)("Anno")), CInt(Tabella.Rows(5)("Mese")), CInt(Tabella.Rows(5)("Stipendio"))})
+        Dim Resoconti As FrmResoconti = Pensioni_2026.My.MyProject.Forms.FrmResoconti
+        Assert.Empty(Messaggi.Raccogli(Sub() Resoconti.CalcolaPensione()))
+        For Each Etichetta In {Resoconti.EtiImpPensQuotaA, Resoconti.EtiImpPensQuotaB, Resoconti.EtiImpPensContributivo, Resoconti.EtiIrpefSuPens, Resoconti.EtiImpPensioneNetta}
+            Assert.NotEqual("", Etichetta.Text)
+        Next
+        Frm.Close()
+    End Sub
 End Class
