@@ -303,12 +303,15 @@ Partial Public Class FrmCumulo
     End Sub
 
     ''' <summary>
-    ''' Leaving an entry field puts its value into the current row.
+    ''' Leaving an entry field puts its value into the current row; the type list, the type whose
+    ''' name it shows, typed or completed.
     ''' </summary>
     Private Sub Campo_Leave(sender As Object, e As EventArgs) Handles MtxtAnno.Leave, MtxtSettimaneDiritto.Leave, MtxtSettimaneMisura.Leave,
             TxtImportoEmolumenti.Leave, TxtTipoValuta.Leave, DbcTipoContribuzione.Leave
         Try
             If BdsImporti.Current Is Nothing Then Exit Sub
+            Dim Indice As Integer = DbcTipoContribuzione.FindStringExact(DbcTipoContribuzione.Text)
+            If sender Is DbcTipoContribuzione AndAlso Indice >= 0 Then DbcTipoContribuzione.SelectedIndex = Indice
             For Each Legame As Binding In CType(sender, Control).DataBindings
                 Legame.WriteValue()
             Next

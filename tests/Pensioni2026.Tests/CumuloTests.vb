@@ -19,9 +19,24 @@ Public Class CumuloTests
         IO.Directory.CreateDirectory(Vb_AvvioPensione.CartellaArchivi)
     End Sub
 
+    Private Shared Sub Evento(Campo As Control, Nome As String, Argomenti As EventArgs)
+        GetType(Control).GetMethod(Nome, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Campo, {Argomenti})
+    End Sub
+
     Private Shared Sub Scrivi(Campo As Control, Testo As String)
         Campo.Text = Testo
-        GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Campo, {EventArgs.Empty})
+        Evento(Campo, "OnLeave", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' A name typed in the type list as Mono's list takes the keys: a key press in its text box,
+    ''' which drops the selected item, then the text that typing and completion leave there.
+    ''' </summary>
+    Private Shared Sub Digita(Lista As ComboBox, Testo As String)
+        Dim Casella As TextBox = GetType(ComboBox).GetField("textbox_ctrl", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Lista)
+        Evento(Casella, "OnKeyPress", New KeyPressEventArgs(Testo(0)))
+        Casella.Text = Testo
+        Evento(Lista, "OnLeave", EventArgs.Empty)
     End Sub
 
     ''' <summary>One yearly row typed in the entry fields.</summary>
@@ -106,7 +121,7 @@ Public Class CumuloTests
         Dim Testi = Messaggi.Raccogli(Sub()
                                           For Each Anno In {1990, 1995, 2000}
                                               AggiungiAnno(F, Anno, 52, 20000)
-                                              Scrivi(F.DbcTipoContribuzione, If(Anno = 1995, "Solo diritto", "Effettiva"))
+                                              Digita(F.DbcTipoContribuzione, If(Anno = 1995, "Solo diritto", "Effettiva"))
                                           Next
                                           Scrivi(F.TxtTipoValuta, "L")
                                           F.CmdSalva.PerformClick()
