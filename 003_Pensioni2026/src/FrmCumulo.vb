@@ -310,8 +310,10 @@ Partial Public Class FrmCumulo
             TxtImportoEmolumenti.Leave, TxtTipoValuta.Leave, DbcTipoContribuzione.Leave
         Try
             If BdsImporti.Current Is Nothing Then Exit Sub
-            Dim Indice As Integer = DbcTipoContribuzione.FindStringExact(DbcTipoContribuzione.Text)
-            If sender Is DbcTipoContribuzione AndAlso Indice >= 0 Then DbcTipoContribuzione.SelectedIndex = Indice
+            If sender Is DbcTipoContribuzione Then
+                Dim Indice As Integer = DbcTipoContribuzione.FindStringExact(DbcTipoContribuzione.Text)
+                If Indice >= 0 Then DbcTipoContribuzione.SelectedIndex = Indice
+            End If
             For Each Legame As Binding In CType(sender, Control).DataBindings
                 Legame.WriteValue()
             Next
