@@ -125,7 +125,7 @@ L0:
 
     Dim Data As Date
     Dim importo As Decimal
-    Dim LivelloStip As Byte
+    Dim LivelloStip As Integer
     MessaggioErrore = ""
     LivelloStip = LivelloStipendio(Mansione)
     ' Before 1 Sep 1995 only rows with anno 0 can match.
@@ -137,7 +137,7 @@ L0:
     Dim result() As DataRow
 
     ' Use the Select method to find all rows matching the filter.
-    result = Ds_Stipendi.Tables("VacaAumenti").Select(Condizione)
+    result = Ds_Stipendi.Tables("VacaAumenti").Select(Condizione, "DataInizio,Anno ASC")
 
     If result.Length > 0 Then
       Data = result.Last()("dataInizio")
@@ -175,7 +175,7 @@ L5:
     On Error GoTo L1
 
     Dim Data As Date
-    Dim LivelloStip As Byte
+    Dim LivelloStip As Integer
     MessaggioErrore = ""
     LivelloStip = LivelloStipendio(Mansione)
     If DataCalcolo < DateSerial(1995, 9, 1) Then
@@ -191,7 +191,7 @@ L5:
     Dim result() As DataRow
 
     ' Use the Select method to find all rows matching the filter.
-    result = Ds_Stipendi.Tables("Vacanza_Contratto").Select(Condizione)
+    result = Ds_Stipendi.Tables("Vacanza_Contratto").Select(Condizione, "DataInizio,Anno ASC")
     If result.Length > 0 Then
       Data = result.Last()("dataInizio")
       _CodiceTipo = CStr(result.Last()("TipoAumento"))
@@ -297,9 +297,9 @@ L1:
     'Data provvisoria
     If DataCalcolo < #4/1/2018# Then Return 0
     If Mansione = DirigSco Then Return 0
-    Dim LivelloStip As Byte = LivelloStipendio(Mansione)
+    Dim LivelloStip As Integer = LivelloStipendio(Mansione)
     Dim Condizione As String = "anno <= " & Anno & " and livello = " & LivelloStip & " and datainizio <= #" & DataCalcolo.ToString("M/dd/yyyy") & "# and dataFine >#" & DataCalcolo.ToString("M/dd/yyyy") & "#"
-    Dim ordine As String = "DataInizio ASC"
+    Dim ordine As String = "DataInizio,Anno ASC"
     Dim result As DataRow() = Ds_Stipendi.Tables("ElementoPerequativo").Select(Condizione, ordine)
     If result.Length > 0 Then
       Return CDec(result.Last()("Importo"))
@@ -318,9 +318,9 @@ L2:
     'Data provvisoria
     If DataCalcolo < #7/1/1999# Then Return 0
     If Mansione = DirigSco Then Return 0
-    Dim LivelloStip As Byte = LivelloStipendio(Mansione)
+    Dim LivelloStip As Integer = LivelloStipendio(Mansione)
     Dim Condizione As String = "anno <= " & Anno & " and livello = " & LivelloStip & " and datainizio <= #" & DataCalcolo.ToString("M/dd/yyyy") & "# and dataFine >#" & DataCalcolo.ToString("M/dd/yyyy") & "#"
-    Dim ordine As String = "DataInizio ASC"
+    Dim ordine As String = "DataInizio,Anno ASC"
     Dim result As DataRow() = Ds_Stipendi.Tables("CompensoAggiuntivo").Select(Condizione, ordine)
     If result.Length > 0 Then
       Return CDec(result.Last()("Importo"))

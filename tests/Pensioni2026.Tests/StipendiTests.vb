@@ -31,6 +31,8 @@ Public Class StipendiTests
         Legge.Ds_Stipendi.Tables("Contingenza").Rows.Add(0, 7, #1/1/1990#, 1000)
         Legge.Ds_Stipendi.Tables("Contingenza").Rows.Add(0, 7, #1/1/1992#, 1100)
         Legge.Ds_Stipendi.Tables("VacaAumenti").Rows.Add(0, 7, #1/1/2019#, 10, #1/1/2020#, "Va")
+        ' A higher class's row with an older start: the latest start still wins.
+        Legge.Ds_Stipendi.Tables("VacaAumenti").Rows.Add(1, 7, #1/1/2018#, 50, #1/1/2020#, "Au")
         Return Legge
     End Function
 
@@ -52,11 +54,26 @@ Public Class StipendiTests
     Public Sub VacanzAumentoNamesItsKindOrReportsNone()
         Dim Legge = Importi()
         Dim Codice As String = "", Tipo As String = ""
-        Assert.Equal(120D, Legge.VacanzAumento(#6/1/2019#, 0, 8, Codice, Tipo))
+        Assert.Equal(120D, Legge.VacanzAumento(#6/1/2019#, 1, 8, Codice, Tipo))
         Assert.Equal("Va", Codice)
         Assert.Equal("Vacanza Contr.", Tipo)
         Assert.Equal(0D, Legge.VacanzAumento(#6/1/2020#, 0, 8, Codice, Tipo))
         Assert.Equal("Nessuna data trovata in compenso aggiuntivo", Legge.MessaggioErrore)
+    End Sub
+
+    <Fact>
+    Public Sub ImpVacanzaContrattoTakesTheLatestStart()
+        Dim Legge = Importi()
+        Dim Vacanza As DataTable = Legge.Ds_Stipendi.Tables("VacaAumenti").Copy()
+        Vacanza.TableName = "Vacanza_Contratto"
+        Vacanza.Columns.Add("Recuperata", GetType(Boolean))
+        For Each Riga As DataRow In Vacanza.Rows
+            Riga("Recuperata") = False
+        Next
+        Legge.Ds_Stipendi.Tables.Add(Vacanza)
+        Dim Codice As String = ""
+        Assert.Equal(120D, Legge.ImpVacanza_Contratto(#6/1/2019#, 1, 8, Codice))
+        Assert.Equal("Va", Codice)
     End Sub
 
     <Fact>
