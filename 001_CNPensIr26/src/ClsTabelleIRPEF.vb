@@ -177,8 +177,8 @@ Public Class ClsTabelleIRPEF
                                          0, 26000.01, 33500.01, 100000.01, _
                                          0, 15000.01, 28000.01, 55000.01, 75000.01, _
                                          0, 15000.01, 28000.01, 50000.01, _
-                                         0, 28000.01, 50000, _
-                                         0, 28000.01, 50000}
+                                         0, 28000.01, 50000.01, _
+                                         0, 28000.01, 50000.01}
         ' From the 2003 rows on, each bracket ends at a whole amount and the next starts 0.01
         ' higher (15000, then 15000.01). Amounts with two decimals thus fall in exactly one
         ' bracket. 1000000000 closes the last bracket of every period.
@@ -204,7 +204,7 @@ Public Class ClsTabelleIRPEF
         ' In the 2026 rows ImpostaMassima equals the tax already due on all lower brackets of the
         ' same period: 28000 × 23% = 6440 at the second bracket, and 6440 + 22000 × 33% = 13700 at
         ' the third. Adding the bracket rate on the excess over its start then gives, for 60000,
-        ' 13700 + 10000 × 43% = 18000.
+        ' 13700 + 9999.99 × 43% = 18000 to the cent.
         Dim ImpostaMax() As String = {0, 720000, 2304000, 6516000, 16716000, 53616000, 0, 720000, 2304000, 6516000, 16716000, 53616000, _
                                       0, 720000, 2304000, 6516000, 16716000, 53616000, 0, 2775000, 6750000, 16800000, 46425000, _
                                       0, 3700000, 6250000, 16300000, 45925000, 0, 3600000, 6000000, 15600000, 44850000, 0, _
@@ -495,7 +495,7 @@ Public Class ClsTabelleIRPEF
     Private Sub CaricaDetrazioniFigli()
         ' DataInizio and DataFine are paired by index, with exactly one deduction row per period.
         Dim DataInizio() As Date = {#1/1/1994#, #1/1/1995#, #1/1/1997#, #1/1/1999#, #1/1/2000#}
-        Dim DataFine() As Date = {#12/31/1994#, #12/31/1996#, #12/11/1998#, #12/31/1999#, #12/31/2001#}
+        Dim DataFine() As Date = {#12/31/1994#, #12/31/1996#, #12/31/1998#, #12/31/1999#, #12/31/2001#}
         Dim DataInizioArray() As DateTime = {DataInizio(0), DataInizio(1), DataInizio(2), DataInizio(3), DataInizio(4)}
         Dim DataFineArray() As DateTime = {DataFine(0), DataFine(1), DataFine(2), DataFine(3), DataFine(4)}
 

@@ -36,8 +36,8 @@ Public Class ClsTasseBuonuscita
             ' Applies the average rate to the taxable share without rounding: 50000 at 23.46 gives
             ' 11730.
             ImportoIrpefTFS = ImponibileIrpefBuonuscita * PercMed / 100
-            ' Net is computed before the clamp below, so a negative tax amount still changes it.
-            ImportoTFSNetto = Math.Round(ImportoBuonuscita - ImportoIrpefTFS - DebitoOpera, 2)
+            ' A negative tax counts as 0 here too, as the clamp below reports it.
+            ImportoTFSNetto = Math.Round(ImportoBuonuscita - Math.Max(0, ImportoIrpefTFS) - DebitoOpera, 2)
 
             If ImportoIrpefTFS < 0 Then
                 ImportoIrpefTFS = 0
