@@ -488,7 +488,7 @@ Public Class ClsCalcolo_Pensione
 
                 _PercentualeRiduzione = Perc_Rid(_MesiTotaliPensione, _EtaAnniAnnoPensione, _DateAndTime, _NumeroMesiDetrazioni)
 
-            ElseIf _DateAndTime > DateSerial(2018, 1, 1) Then    ' Successivo 2018
+            ElseIf _DateAndTime >= DateSerial(2017, 12, 31) Then    ' Successivo 2018
 
                 _PercentualeRiduzione = Perc_Rid(_MesiTotaliPensione, _EtaAnniAnnoPensione, _DateAndTime, _NumeroMesiDetrazioni)
 
@@ -697,8 +697,8 @@ Public Class ClsCalcolo_Pensione
             _TotaleMontanteContributivo = _MontanteContributivo + _MontanteInabilita
 
             If _ApplicationDate < New Date(2001, 12, 31) Then
-                _TotaleMontanteContributivo = _TotaleMontanteContributivo * 1936.27
-                _ImpFineTotalePensioneMassima = _ImpFineTotalePensioneMassima * 1936.27
+                _TotaleMontanteContributivo = _MontanteContributivo / 1936.27 + _MontanteInabilita
+                _ImpFineTotalePensioneMassima = _ImpFineTotalePensioneMassima / 1936.27
             End If
 
             Dim _MesiDetrazionePens As Integer
@@ -733,7 +733,7 @@ Public Class ClsCalcolo_Pensione
 
             If ImpPensQuotaB >= 0 Then _ImpMediaPensioneRetributiva = _ImpMediaPensioneRetributiva + ImpPensQuotaB
 
-            If _DataFineRetributivo > New Date(2011, 12, 31) Then ' Retributivo anche dopo il 2011: trovo il max
+            If _DataFineRetributivo > New Date(2011, 12, 31) Then ' Retributivo anche dopo il 2011: trovo il minore
 
                 If _ImpPensQuotaB1 > 0 And _ImpPensContributivo > _ImpPensQuotaB1 Then
 
@@ -782,7 +782,7 @@ Public Class ClsCalcolo_Pensione
 
                 ImpDetrazLegge95 = _ImpDetrazioneLegge95 / 12
 
-                _ImpTotalePensioneRidotto = _ImpTotalePensioneRidotto - ImpDetrazLegge95
+                _ImpTotalePensioneRidotto = _ImpTotalePensioneRidotto - _ImpDetrazioneLegge95
 
             End If
 
@@ -1200,7 +1200,7 @@ Public Class ClsCalcolo_Pensione
             Else
                 ' Keeps only whole 30-day months. Example: from 1 Jul there are 184 days, kept as
                 ' 180.
-                _GiorniAnno = _GiorniAnno \ 30 * 30
+                _GiorniAnno = (_GiorniAnno \ 30) * 30
                 _MeseInizioF = 1
                 _AnnoInzioF = _AnnoRif + 1
             End If
@@ -1464,7 +1464,7 @@ Errore:
             NomeTipoPensione = "Non si può andare - Calcolo fatto per anzianità"
 
             Dim __PercVecchiaPossibilita As Single = 0
-            VecchiaPossibilita(_Anni, Perc_Rid)
+            VecchiaPossibilita(_Anni, __PercVecchiaPossibilita)
 
             Perc_Rid = __PercVecchiaPossibilita
 
@@ -1628,7 +1628,7 @@ Errore:
                         _AnniIniz = _AnniPensionePrima92 + CInt((20 - _AnniPensionePrima92) * 2.25 - 0.02)
                         If _AnniIniz < 20 Then _AnniIniz = 20
 
-                        If _AnniLimiteEta <= Etautente And Val(Vb_AvvioPensione.DatiAnagrafe.EtaAnniDataPensione) >= _AnniIniz Then
+                        If _AnniLimiteEta <= Etautente And _Anni >= _AnniIniz Then
 
                             Dim __PercVecchiaPossibilita As Single = 0
                             VecchiaPossibilita(_Anni, __PercVecchiaPossibilita)
@@ -1708,7 +1708,7 @@ Errore:
                     Else
 
                         If Vb_AvvioPensione.DatiAnagrafe.OpzioneTuttoContributivo Then
-                            If Not Vb_AvvioPensione.DatiAnagrafe.Sesso = "F" Then
+                            If Not UCase(Vb_AvvioPensione.DatiAnagrafe.Sesso) = "F" Then
                                 ' La pensione tutto contributiva è prevista solo per le donne
                                 _PossibilitaPensione = False
                                 _NometipoPensione = "La pensione tutto contributivo è prevista solo per le donne "
@@ -1878,7 +1878,7 @@ Errore:
 
         _ImportoMedio = ImpStipendioMedio_0(_DataCessazione, _TipoCalcoloPensione, _MesiDal92, _DataInizialeMedio, _ContingenzaFinale, _Stato)
 
-        If _DataCessazione < New Date(2001, 12, 31) Then _ImportoMedio = _ImportoMedio * 1936.27
+        If _DataCessazione < New Date(2001, 12, 31) Then _ImportoMedio = _ImportoMedio / 1936.27
 
         If _DataFineRetributivo > New Date(1995, 12, 31) Then
 
@@ -1974,7 +1974,7 @@ Errore:
         Dim _ValoreIstatFinale As Single = _TabCoeff.Rows(0)("IstatFinale")
 
         Dim _NumeroMesiSomma As Integer = 0
-        Dim _ImpRetributivoPerContributoTotale As Integer = 0
+        Dim _ImpRetributivoPerContributoTotale As Decimal = 0
 
         Dim _DataFine As Date = _DataCessazione
 
@@ -2225,7 +2225,7 @@ Errore:
         Dim _AnnoCalcolo As Integer = _DataCessazione.Year
 
         Dim _NumeroMesiSomma As Integer = 0
-        Dim _ImpRetributivoPerContributoTotale As Integer = 0
+        Dim _ImpRetributivoPerContributoTotale As Decimal = 0
 
         Dim _DataFine As Date = _DataCessazione
 
@@ -2551,7 +2551,7 @@ Errore:
 
         End If
 
-        Dim _AnnimancantiPensione95 As Integer = _MesiTotaliPensione95 \ 30
+        Dim _AnnimancantiPensione95 As Integer = _MesiTotaliPensione95 \ 12
 
         Dim _AnniFiguraiti As Integer = 0
         Dim _MesiFiguraiti As Integer = 0
@@ -2590,7 +2590,7 @@ Errore:
         Select Case _AnnimancantiPensione95
             Case Is >= 18
 
-                If Vb_AvvioPensione.DatiAnagrafe.Sesso = "F" Then
+                If UCase(Vb_AvvioPensione.DatiAnagrafe.Sesso) = "F" Then
 
                     _AnniPensione = _AnniRequisito_Contributivo - _AnniPensione_Eta + _AnniPensione
 
@@ -2613,7 +2613,7 @@ Errore:
 
                 _ImpMedInabContributivo = ImpStipendioMedio_Inabilita(Vb_AvvioPensione.DatiAnagrafe.DataCessazioneLavoro, "I", 60, _DataInizialeInabilita, _ContingenzaFinale, 0)
 
-                If Vb_AvvioPensione.DatiAnagrafe.DataCessazioneLavoro < New Date(2001, 12, 31) Then _ImpMedInabContributivo = _ImpMedInabContributivo * 1936.27
+                If Vb_AvvioPensione.DatiAnagrafe.DataCessazioneLavoro < New Date(2001, 12, 31) Then _ImpMedInabContributivo = _ImpMedInabContributivo / 1936.27
 
                 _ContingenzaFinale = 0
 

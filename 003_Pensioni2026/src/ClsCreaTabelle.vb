@@ -729,7 +729,7 @@ Public Class ClsCreaTabelle
         With VbInquadramenti.TBInquadro96
 
             .Columns.Add("DataCorrente", System.Type.GetType("System.DateTime"))
-            .Columns.Add("Mansione", System.Type.GetType("System.String"), CStr(60))
+            .Columns.Add("Mansione", System.Type.GetType("System.String")).MaxLength = 60
             .Columns.Add("AnniGiuridEcon", System.Type.GetType("System.Int16"))
             .Columns.Add("MesiGiuridEcon", System.Type.GetType("System.Single"))
             .Columns.Add("AnniSoloEcon", System.Type.GetType("System.Int16"))
@@ -739,13 +739,13 @@ Public Class ClsCreaTabelle
             .Columns.Add("Anni95", System.Type.GetType("System.Int16"))
             .Columns.Add("Posiz95", System.Type.GetType("System.Int16"))
             .Columns.Add("Classe96", System.Type.GetType("System.Int16"))
-            .Columns.Add("Classe96Assegnata", System.Type.GetType("System.String"), CStr(10))
+            .Columns.Add("Classe96Assegnata", System.Type.GetType("System.String")).MaxLength = 10
             .Columns.Add("AnniNellaClasse", System.Type.GetType("System.Int16"))
             .Columns.Add("AnniMancanti", System.Type.GetType("System.Int16"))
             .Columns.Add("OreAggiornamento", System.Type.GetType("System.Int16"))
             .Columns.Add("DataProssimoCambio", System.Type.GetType("System.DateTime"))
             .Columns.Add("ClasseSuccessiva", System.Type.GetType("System.Int16"))
-            .Columns.Add("ClasseSuccessivaAssegnata", System.Type.GetType("System.String"), CStr(10))
+            .Columns.Add("ClasseSuccessivaAssegnata", System.Type.GetType("System.String")).MaxLength = 10
             .Columns.Add("Stip95", System.Type.GetType("System.Decimal"))
             .Columns.Add("Funz95", System.Type.GetType("System.Decimal"))
             .Columns.Add("Aumenti95", System.Type.GetType("System.Decimal"))

@@ -110,20 +110,23 @@ Public Class ClsCumulo
 
 
             ' Quotas must run before the totals. Each failed quota leaves Decimal.MinValue in its
-            ' monthly field, and that value enters the sum below.
+            ' monthly field, so the total is summed only when all three succeeded; otherwise it
+            ' stays 0 and Calcola returns False.
             CalcoloQuotaA_Effettuato = CalcolaQuotaA()
             CalcoloQuotaB_Effettuato = CalcolaQuotaB()
             CalcoloQuotaC_Effettuato = CalcolaQuotaC()
 
             ImpMensilePensione_Tot = 0
-            ImpMensilePensione_Tot += ImpMensilePensione_QuotaA
-            ImpMensilePensione_Tot += ImpMensilePensione_QuotaB
-            ImpMensilePensione_Tot += ImpMensilePensione_QuotaC
+            If CalcoloQuotaA_Effettuato And CalcoloQuotaB_Effettuato And CalcoloQuotaC_Effettuato Then
+                ImpMensilePensione_Tot += ImpMensilePensione_QuotaA
+                ImpMensilePensione_Tot += ImpMensilePensione_QuotaB
+                ImpMensilePensione_Tot += ImpMensilePensione_QuotaC
+            End If
 
             CalcolaQuotaTotaliDiritto()
             CalcolaQuotaTotaliUtili()
 
-            Return True
+            Return CalcoloQuotaA_Effettuato And CalcoloQuotaB_Effettuato And CalcoloQuotaC_Effettuato
         Catch ex As Exception
             MostraErrore(ex, "Ricalcola Cumulo", "")
         End Try
@@ -149,7 +152,7 @@ Public Class ClsCumulo
         GiorniTotUtili = 0
         SettimaneTotUtili = 0
 
-        SettimaneTotUtili = TabEmolumentiEffettivi.Compute("Sum(SettimaneDiritto)", "Anno >0")
+        If TabEmolumentiEffettivi.Rows.Count > 0 Then SettimaneTotUtili = TabEmolumentiEffettivi.Compute("Sum(SettimaneDiritto)", "Anno >0")
 
         DividiSettimane(SettimaneTotUtili, AnniTotUtili, MesiTotUtili, GiorniTotUtili)
     End Function
@@ -308,9 +311,9 @@ Public Class ClsCumulo
             DSEmolumentoMedioA_B = Ds.Tables("_tabellaImportiMedi")
 
             CalcoloStipendioMedio(TabEmolumenti, TabEmolumentiMedi, StipMedio)
-            ' The Quota B average is taken from this second call, built on the contributing rows
-            ' only. The first call only fills TabEmolumentiMedi.
-            CalcoloStipendioMedio(TabEmolumentiEffettivi, DSEmolumentoMedioA_B, 0)
+            ' The Quota B average is taken from this second call, built on the contributing rows,
+            ' or on all rows when none contribute. The first call only fills TabEmolumentiMedi.
+            CalcoloStipendioMedio(Dsorgente, DSEmolumentoMedioA_B, 0)
 
             If DSEmolumentoMedioA_B.Rows.Count > 0 Then
                 NumeroSettimane_QuotaB = DSEmolumentoMedioA_B.Compute("Sum(NumeroSettimane)", "Anno>0")
@@ -343,9 +346,9 @@ Public Class ClsCumulo
         Try
             Dim DsImporti As DataTable
             DsImporti = TabEmolumenti
-            Dim Dr() As DataRow = DsImporti.Select("Anno >1996")
+            Dim Dr() As DataRow = DsImporti.Select("Anno >1995")
             If Dr.Length > 0 Then
-                CalcolaMontante(Ds.Tables("_tabellamontante"), TabEmolumenti, MontanteContributivo)
+                If CalcolaMontante(Ds.Tables("_tabellamontante"), TabEmolumenti, MontanteContributivo) = False Then Return False
             Else 'Se sono minori di 1996 non esiste Quota C
                 MontanteContributivo = 0
 
@@ -453,6 +456,8 @@ Public Class ClsCumulo
     Private Function CalcoloStipendioMedio(_TabellaEmolumenti As DataTable, _TabImportiMedi As DataTable, ByRef _StipMedio As Decimal) As Boolean
         _StipMedio = -1
         _TabImportiMedi.Clear()
+        ' With no year after 1992 the table stays empty, and Quota B takes its zero branch.
+        If _TabellaEmolumenti.Select("Anno >1992").Length = 0 Then Return False
         Dim Indice As Integer
         Dim ImpRetr As Decimal
         Dim IstatMassimo As Single
@@ -636,12 +641,13 @@ Public Class ClsCumulo
         ' AddWithKey loads the primary key, which Rows.Find below needs.
         Adattatore.MissingSchemaAction = MissingSchemaAction.AddWithKey
         Try
-            ' CnStipendi must be closed on entry, because Open on an open connection throws and
-            ' this method then returns 0. Finally closes it again either way.
+            ' CnStipendi must be closed on entry, because Open on an open connection throws; the
+            ' error is shown and this method then returns 0. Finally closes it again either way.
             CnStipendi.Open()
             Adattatore.Fill(DsLocal, "AliquotaContributiva")
 
         Catch ex As Exception
+            MostraErrore(ex, "Aliquota contributiva", "EldaZaAliquotaContributiva")
             Return 0.0F
         Finally
             CnStipendi.Close()

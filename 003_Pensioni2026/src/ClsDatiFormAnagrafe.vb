@@ -532,12 +532,12 @@ Public Class ClsDatiFormAnagrafe
     '********************************************************************************************
     Friend Function TrovaPercentualeMassimaRetributivo() As Single
         _PercentualeMassimaRetributivo = 0
-        ' The percentage is 80 for a cessation up to 31/12/2011. After that date, a sixth of (Q100
-        ' months + 480) is added, rounded to two decimals.
+        ' The percentage is 80 for a cessation up to 31/12/2011. After that date, a sixth of the
+        ' Q100 months over 480 is added, rounded to two decimals: 505 months give 84.17.
         Dim MesiRichiestiQ100 As Integer = TrovaMesiRichiestiPensione(_DataCessazioneLavoro, _Sesso, "Q100")
         Dim PercentualeMassima As Single = 80
         If _DataCessazioneLavoro > #12/31/2011# Then
-            Dim MesiAggiunti60 As Integer = MesiRichiestiQ100 + 480
+            Dim MesiAggiunti60 As Integer = MesiRichiestiQ100 - 480
             Dim UnSesto As Single = 1 / 6
             PercentualeMassima = PercentualeMassima + Math.Round(UnSesto * MesiAggiunti60, 2)
         End If

@@ -103,6 +103,13 @@ Public Class ClsMontanteContributivo
 		End Try
 
 	End Function
+	''' <summary>The sum of a monthly column over Filtro; 0 when no month matches.</summary>
+	Private Function SommaMensile(Colonna As String, Filtro As String) As Decimal
+		Dim Somma As Object = Vb_AvvioPensione.DsRiepilogoStipendi.ImportiStipendiMensili.Compute("Sum(" & Colonna & ")", Filtro)
+		If IsDBNull(Somma) Then Return 0
+		Return Somma
+	End Function
+
 	Friend Function ImpMontanteContributivo_Riepilogo(ByVal DataInizioContributivo As Date _
 											 , ByVal DataCessazione As Date, ByVal Montanteiniziale As Decimal _
 										   , Optional ByRef Stato As Integer = 0) As Decimal
@@ -156,31 +163,31 @@ Public Class ClsMontanteContributivo
 				CompArrivo = DateSerial(annocurrent, 12, 31)
 				filtro = "Anno = " & annocurrent
 				' The first year takes months from the start month onward; the last year takes
-				' months up to the end month.
+				' months up to the end month, also when it is the first year.
 				If annocurrent = DataI.Year Then
 					CompPartenza = DataI
 					filtro = "Anno = " & annocurrent & " and mese >= " & CompPartenza.Month
+					If annocurrent = DataF.Year Then filtro = filtro & "  and Mese <= " & DataF.Month
 				ElseIf annocurrent = DataF.Year Then
 					CompArrivo = DataF
 					filtro = "Anno = " & annocurrent & "  and Mese <= " & CompArrivo.Month & ""
 				ElseIf annocurrent > DataF.Year Then
 					Exit Do
 				End If
-				' Compute returns DBNull for a year with no monthly rows. The conversion throws
-				' and the outer Catch ends the whole calculation.
-				ImpRetrAnnoCorrente = Vb_AvvioPensione.DsRiepilogoStipendi.ImportiStipendiMensili.Compute("Sum(TotaleEffettivo)", filtro)
+				' A year with no monthly rows, such as unpaid leave, sums to 0.
+				ImpRetrAnnoCorrente = SommaMensile("TotaleEffettivo", filtro)
 				Dim ContingenzaEffettiva As Decimal
-				ContingenzaEffettiva = Vb_AvvioPensione.DsRiepilogoStipendi.ImportiStipendiMensili.Compute("Sum(ContingenzaEffettiva)", filtro)
+				ContingenzaEffettiva = SommaMensile("ContingenzaEffettiva", filtro)
 				Dim MaggioreEffettivo As Decimal
-				MaggioreEffettivo = Vb_AvvioPensione.DsRiepilogoStipendi.ImportiStipendiMensili.Compute("Sum(MaggioreEffettivo)", filtro)
+				MaggioreEffettivo = SommaMensile("MaggioreEffettivo", filtro)
 
 				Dim Totale As Decimal
 				Dim Contingenza As Decimal
 				Dim Maggiore As Decimal
 				Dim TotaleEffettivo As Decimal
-				Totale = Vb_AvvioPensione.DsRiepilogoStipendi.ImportiStipendiMensili.Compute("Sum(Totale)", filtro)
-				Contingenza = Vb_AvvioPensione.DsRiepilogoStipendi.ImportiStipendiMensili.Compute("Sum(Contingenza)", filtro)
-				Maggiore = Vb_AvvioPensione.DsRiepilogoStipendi.ImportiStipendiMensili.Compute("Sum(Maggiore)", filtro)
+				Totale = SommaMensile("Totale", filtro)
+				Contingenza = SommaMensile("Contingenza", filtro)
+				Maggiore = SommaMensile("Maggiore", filtro)
 				TotaleEffettivo = Totale + Contingenza
 				ImpRetrAnnoCorrente18 = Maggiore
 				' Part-time staff use the amounts actually paid instead of the nominal ones.
@@ -211,11 +218,11 @@ Public Class ClsMontanteContributivo
 					Dim MontanteRiv As Decimal
 					' Example: a previous capital of 10,000 at index 1.02 becomes 10,200. Pay of
 					' 30,000 at rate 33 adds 9,900, so 20,100 carries to the next year.
-					MontanteRiv = CDec(Montante * PIL)
+					MontanteRiv = Montante * CDec(PIL)
 					newRowMontante("MontanteContrRivalutato") = MontanteRiv
 					' Only TotaleEffettivo is charged at the rate; the 18 amount is stored but not
 					' added to the capital.
-					MontanteAnnoCorr = CDec(TotaleEffettivo * AliqCont / 100)
+					MontanteAnnoCorr = TotaleEffettivo * CDec(AliqCont) / 100
 					newRowMontante("MontanteContrAnnoCorrente") = MontanteAnnoCorr
 					Dim MontanteComp As Decimal
 					MontanteComp = MontanteAnnoCorr + MontanteRiv
@@ -254,6 +261,7 @@ Public Class ClsMontanteContributivo
 			DaAliquotaContr.Fill(CnStipData, "AliquotaContributiva")
 
 		Catch ex As Exception
+			MostraErrore(ex, "Aliquota contributiva", "EldazaAliquotaContribuzione")
 			Return 0
 		Finally
 			' Also runs on the early Return, so the connection is closed on both paths.

@@ -167,12 +167,11 @@ Friend Class ClsPensione_CalcoloDatiUtili
     End Property
 
     ''' <summary>
-    ''' A single string is shared by all indices, so the getter returns the last value set whatever
-    ''' Indice is. The setter never recalculates, whatever CkRicalcola is.
+    ''' The setter never recalculates, whatever CkRicalcola is.
     ''' </summary>
     Friend Property TipoServizi(Indice As Integer, Optional CkRicalcola As Boolean = True) As String
         Get
-            Return _TipoServizi
+            Return C_TabellaDatiUtili.TipoServizi(Indice, False)
         End Get
         Set(ByVal value As String)
             _TipoServizi = value

@@ -77,6 +77,8 @@ Public Class ClsServiziPreruolo
                         Case "LE29"
                             ClasseRow = 0
                             Exit Select
+                        Case Else
+                            ClasseRow = 0
                     End Select
 
                     ' Class 0 fills only its own slot. Classes 1 to 5 also feed the total at index
@@ -113,8 +115,9 @@ Public Class ClsServiziPreruolo
             Dim PercPart As Single = 0
             Try
                 ' This is a ratio of day-weighted sums. For example, 18 hours done against 36 over
-                ' the same days give 1 - 0.5 = 0.5.
-                PercPart = 1 - OrarioTeorico / OrarioLavoro
+                ' the same days give 1 - 0.5 = 0.5. The Decimal division throws when no hours
+                ' were summed, so the Catch takes the full share.
+                PercPart = 1 - CDec(OrarioTeorico) / OrarioLavoro
             Catch ex As Exception
                 PercPart = 1
             End Try
@@ -157,6 +160,10 @@ Public Class ClsServiziPreruolo
             MyView.Sort = "DataInizio ASC"
             Dim Inizio As Date = MyView(0).Item("DataInizio")
             Dim Fine As Date = MyView(0).Item("DataFine")
+            If Fine < Inizio Then
+                MsgBox("La data finale è precedente alla data inizio")
+                Return True
+            End If
             Dim ascend As Integer
             For ascend = 1 To MyView.Count - 1
                 Dim InizioTmp As Date = MyView(ascend).Item("DataInizio")

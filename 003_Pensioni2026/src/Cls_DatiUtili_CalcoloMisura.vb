@@ -50,7 +50,7 @@ Partial Public Class Cls_DatiUtili_CalcoloMisura
 
     ''' <summary>
     ''' The order matters because the percentages read the years and months that SuddividiInPeriodi
-    ''' writes. CalcoloEffettuato is True only when no exception reaches this method.
+    ''' writes. CalcoloEffettuato is True only when both parts finish without an error.
     ''' </summary>
     Friend Function Ricalcola() As Boolean
         CalcoloEffettuato = False
@@ -63,8 +63,8 @@ Partial Public Class Cls_DatiUtili_CalcoloMisura
 
         Try
             Dim k As Integer = 0
-            SuddividiInPeriodi()
-            CalcolaPercentualiPensione()
+            If Not SuddividiInPeriodi() Then Return False
+            If Not CalcolaPercentualiPensione() Then Return False
             CalcoloEffettuato = True
 
         Catch c1 As InvalidOperationException
@@ -138,7 +138,7 @@ Partial Public Class Cls_DatiUtili_CalcoloMisura
     ''' Month counts are floored at zero, because the part-time deduction can push a total below
     ''' zero. Mesi94 is the first argument of every percentage call.
     ''' </summary>
-    Public Sub CalcolaPercentualiPensione()
+    Public Function CalcolaPercentualiPensione() As Boolean
         Try
             Dim Mesi95, Mesi94, Mesi92, Mesi97, Mesi2011, Mesi_ADMinATT As Integer
             Mesi95 = Fine95Anni * 12 + Fine95Mesi
@@ -190,11 +190,12 @@ Partial Public Class Cls_DatiUtili_CalcoloMisura
             End If
 
             PercentualeContributivo = ImpPercentualeContributivo(DataPensTemp, AnniPensTemp, MesiPensTemp, 0)
-
+            Return True
         Catch ex As Exception
             MostraErrore(ex, "Calcola Percentuali Pensione", "")
         End Try
-    End Sub
+        Return False
+    End Function
 
     ''' <summary>
     ''' More than 20 leftover days count as one extra month, carrying into years: 10 years 11 months

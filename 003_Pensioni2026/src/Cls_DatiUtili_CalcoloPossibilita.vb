@@ -97,8 +97,8 @@ Public Class Cls_DatiUtili_CalcoloPossibilita
 
             CalcoloEffettuato = True
         Catch ex_genera As InvalidOperationException
-            DatoErrore = _DatoErrore & ex_genera.ToString
-            AggiungiDatoErrore(DatoErrore, DatoErrore_Routine)
+            _DatoErrore = DatoErrore & ex_genera.ToString
+            AggiungiDatoErrore(_DatoErrore, DatoErrore_Routine)
         Catch ex As Exception
             MostraErrore(ex, "Ricalcola Date Pensione", "")
         End Try
@@ -122,11 +122,11 @@ Public Class Cls_DatiUtili_CalcoloPossibilita
                     Dim MesiUomoTotale As Integer = DrTmp.Item("MesiUomoTotale")
                     Dim MesiDonnaTotale As Integer = DrTmp.Item("MesiDonnaTotalePub")
                     Dim TotMesi As Integer = DateDiff(DateInterval.Month, DataNascita, DataFineAnnoRif)
-                    If Me.Sesso = "M" And TotMesi > MesiUomoTotale Then
+                    If UCase(Me.Sesso) = "M" And TotMesi > MesiUomoTotale Then
                         DataPensioneVecchiaia = DateAdd("m", MesiUomoTotale, DataNascita)
                         Value_FOUND = True
                         Exit For
-                    ElseIf Me.Sesso = "F" And TotMesi > MesiDonnaTotale Then
+                    ElseIf UCase(Me.Sesso) = "F" And TotMesi > MesiDonnaTotale Then
                         DataPensioneVecchiaia = DateAdd("m", MesiDonnaTotale, DataNascita)
                         Value_FOUND = True
                         Exit For
@@ -364,9 +364,9 @@ Public Class Cls_DatiUtili_CalcoloPossibilita
                 End Select
                 ' The option date is the later of the age date and the 35-year date.
                 If Data35AnniOpzioneDonna < DataEtaOpzioneDonna Then
-                    _DataOpzioneDonna = DataEtaOpzioneDonna
+                    DataOpzioneDonna = DataEtaOpzioneDonna
                 ElseIf Data35AnniOpzioneDonna >= Data35AnniOpzioneDonna Then
-                    _DataOpzioneDonna = Data35AnniOpzioneDonna
+                    DataOpzioneDonna = Data35AnniOpzioneDonna
                 Else
                     Return False
                 End If

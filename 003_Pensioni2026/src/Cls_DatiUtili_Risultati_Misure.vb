@@ -598,13 +598,14 @@ Public Class Cls_DatiUtili_RisultatiMisura
         End Get
     End Property
     ''' <summary>
-    ''' This is the GiorniTot_FINeRuolo sum minus 1,000,000. For example, 12000 gives -988000.
+    ''' This is the GiorniTot_FINeRuolo sum plus the days from the end of the role to the end of the
+    ''' year, GiorniTot_FR_FA. For example, 12000 and 120 give 12120.
     ''' </summary>
     Friend ReadOnly Property GiorniTot_FINe_Anno() As Integer
         Get
             GiorniTot_FINe_Anno =
             GiorniTot_IN_92 + GiorniTot_93_94 + GiorniTot_95_95 + GiorniTot_96_97 + GiorniTot_98_11 _
-                + GiorniTot_12_FI - 1000000
+                + GiorniTot_12_FI + GiorniTot_FR_FA
         End Get
     End Property
 

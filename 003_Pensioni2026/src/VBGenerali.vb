@@ -781,7 +781,7 @@ Module VBGenerali
 
 #Region " Gestione Lire / Euro"
 
-    Friend Function CambiaLireEuro(ByVal Importo As Decimal, ByVal Data As Date) As Boolean
+    Friend Function CambiaLireEuro(ByRef Importo As Decimal, ByVal Data As Date) As Boolean
 
         Dim DataCorrente As Date = Data
         Select Case FlagImportiInEuro
@@ -795,7 +795,7 @@ Module VBGenerali
                 Importo /= 1936.27
         End Select
 
-
+        Return True
     End Function
 #End Region
 
@@ -1028,7 +1028,7 @@ Module VBGenerali
             Anno = Mese3 \ 12
             Mese = Mese3 Mod 12
             Anno = Anno * DatoInizioSegno
-            Mese3 = Mese3 * DatoInizioSegno
+            Mese = Mese * DatoInizioSegno
             Giorno = 0
             Stato = 0
             Exit Sub
@@ -1219,11 +1219,11 @@ GestioneErrori:
         If args.StatementType = StatementType.Delete Then
             ' Appends to Deletes.log in the current working directory, creating it if missing. The
             ' row must have a CustomerID column with an original version.
-            Dim writer As TextWriter = File.AppendText("Deletes.log")
-            writer.WriteLine("{0}: Customer {1} Deleted.", _
-              DateTime.Now, args.Row("CustomerID", _
-              DataRowVersion.Original))
-            writer.Close()
+            Using writer As TextWriter = File.AppendText("Deletes.log")
+                writer.WriteLine("{0}: Customer {1} Deleted.", _
+                  DateTime.Now, args.Row("CustomerID", _
+                  DataRowVersion.Original))
+            End Using
         End If
     End Sub
 

@@ -326,11 +326,11 @@ Optional ByRef _AnniFineAnno As Short = Short.MinValue, Optional ByRef _MesiFine
                 Dim _dataFineAnno As Date = DateSerial(_DataFin.Year, 12, 31)
 
                 ' The age is measured up to the day before _DataFin, so the end date itself is
-                ' not counted as lived. The first three outputs were reset to Short.MinValue
+                ' not counted as lived. The first four outputs were reset to Short.MinValue
                 ' above, so a failure leaves them marked. The optional year-end outputs are
                 ' not reset and keep their previous values on failure.
                 VBGenerali.CalcDiffDate(_DataNascita, _DataFin.AddDays(-1), _Anni,
-_Mesi, _Giorni, False, 0)
+_Mesi, _Giorni, False, _GiorniTotali)
                 Dim Ani As Short
                 Dim Mesi As Short
                 Dim Giorni As Short
@@ -417,16 +417,15 @@ Mesi, Giorni, False, _GiorniMacantiFineAnno)
                         ' birth date of 31/03/1960 and the year 2027, this gives
                         ' (2027-1960)*12 + (12-3) = 813.
                         Dim MesiFra As Integer = DateDiff(DateInterval.Month, _DataNascita, data31Dicembre)
-                        ' The test is strictly greater than. The check on sex upper-cases the
-                        ' value, but these comparisons do not, so "m" or "f" match no row and
-                        ' end on the fallback below.
-                        If _Sesso = "M" And MesiFra > _MesiUomoTotale Then
+                        ' The test is strictly greater than. The sex is upper-cased as in its
+                        ' check, so "m" and "f" count as "M" and "F".
+                        If UCase(_Sesso) = "M" And MesiFra > _MesiUomoTotale Then
                             ' DateAdd by months clamps to the end of the month. 31/01/1960
                             ' plus 1 month gives 29/02/1960.
                             _DataPensioneVecchiaia = DateAdd("m", _MesiUomoTotale, _DataNascita)
                             _FlagPreso = True
                             Exit For
-                        ElseIf _Sesso = "F" And MesiFra > _MesiDonnaTotale Then
+                        ElseIf UCase(_Sesso) = "F" And MesiFra > _MesiDonnaTotale Then
                             _DataPensioneVecchiaia = DateAdd("m", _MesiDonnaTotale, _DataNascita)
                             _FlagPreso = True
                             Exit For
@@ -614,13 +613,13 @@ Mesi, Giorni, False, _GiorniMacantiFineAnno)
                     If DataInizioContributivo < #1/1/2013# Then DataInizioContributivo = #1/1/2013#
                 End If
 
+                ' A contributory start after the cessation ends the "retributivo" period on
+                ' the cessation date. Otherwise it ends the day before the contributory start
+                ' when that start is later than the economic hire. A start of 01/01/2013 gives
+                ' 31/12/2012. Otherwise it ends on 31/12/2011.
                 If DataInizioContributivo > DataCessazione Then
                     DataFineRetributivo = DataCessazione
-                End If
-                ' The "retributivo" period ends the day before the contributory start when
-                ' that start is later than the economic hire. A start of 01/01/2013 gives
-                ' 31/12/2012. Otherwise it ends on 31/12/2011.
-                If DataInizioContributivo > Me.C_Anagrafe.DataImmissioneEconomica Then
+                ElseIf DataInizioContributivo > Me.C_Anagrafe.DataImmissioneEconomica Then
 
                     DataFineRetributivo = DataInizioContributivo.AddDays(-1)
                 Else
@@ -695,9 +694,9 @@ Mesi, Giorni, False, _GiorniMacantiFineAnno)
 
                 ' The cases are matched in order. If DataCessazione is 31/12/2011, the 2011
                 ' case takes it. The 1995 case is reached only when the contributory start is
-                ' 01/01/1996. With no match, the "fine retributivo" years and months stay at
-                ' ValoreErrato, and the percentage keeps the value from
-                ' PercentualeContributivo assigned above.
+                ' 01/01/1996 or the cessation is 31/12/1995. With no match, the "fine
+                ' retributivo" years and months stay at ValoreErrato, and the percentage keeps
+                ' the value from PercentualeContributivo assigned above.
                 Select Case DataFineRetributivo
                     Case #12/31/1995#
                         MesiPensioneFineretributivo = MesiPensione95

@@ -446,12 +446,12 @@ Module Vb_Istat
                 Dato = Riga.Item("Media")
             Else
 
-                Dato = Riga.Item("IndiceINPS")
+                Dato = Indice_INPS(_Anno)
                 If Dato < 0 Then              'Se Anni doppi, il coefficente negativo ( = -1)... Provo a prendere l'anno precedente
                     Dim K As Integer = 1
                     While Dato < 1
                         Dim R_Previous As DataRow = DsIstat.Tables("TabIstatRivalutato").Rows.Find(_Anno - K)
-                        If Not IsNothing(Riga) Then Dato = R_Previous.Item("IndiceINPS")
+                        If IsNothing(R_Previous) Then Exit While Else Dato = Indice_INPS(_Anno - K)
                         K += 1
                     End While
                 End If

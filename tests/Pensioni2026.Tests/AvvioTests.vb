@@ -13,6 +13,13 @@ Public Class AvvioTests
         Assert.Equal(15, DsArchivi.Tables("PercCont2019").Rows.Count)
         Assert.Equal(20, TabRegione.Rows.Count)
         Assert.True(TBInquadro96.Columns.Count > 0)
+        Dim Inquadro As DataRow = TBInquadro96.NewRow
+        Inquadro("Mansione") = "Docente"
+        Inquadro("Classe96Assegnata") = "3"
+        Inquadro("ClasseSuccessivaAssegnata") = "4"
+        TBInquadro96.Rows.Add(Inquadro)
+        Assert.Equal({"Docente", "3", "4"}, {Inquadro("Mansione"), Inquadro("Classe96Assegnata"), Inquadro("ClasseSuccessivaAssegnata")})
+        TBInquadro96.Rows.Remove(Inquadro)
         Assert.Equal(804, CInt(DsArchivi.RequisitiPensioneVecchiaia.Select("Anno = 2026")(0)("MesiUomoTotale")))
         Assert.Equal(502, CInt(DsArchivi.RequisitiPensioneAnticipata.Select("Anno = 2026")(0)("MesiDonnaTotale_A")))
     End Sub
@@ -107,5 +114,15 @@ Public Class AvvioTests
     Public Sub HoursOfAKnownAndAnUnknownRole()
         Assert.Equal(18, VBLeggeImporti.Oremansione(7))
         Assert.Equal(0, VBLeggeImporti.Oremansione(99))
+    End Sub
+
+    <Fact>
+    Public Sub LireBecomeEuroAndABackwardSpanIsNegativeInEveryPart()
+        Dim Importo As Decimal = 1936270D
+        Assert.True(CambiaLireEuro(Importo, #1/1/2001#))
+        Assert.Equal(1000D, Math.Round(Importo, 2))
+        Dim Anni, Mesi, Giorni As Integer
+        BakDiffDate(#3/31/2021#, #1/1/2020#, Anni, Mesi, Giorni)
+        Assert.Equal({-1, -3, 0}, {Anni, Mesi, Giorni})
     End Sub
 End Class

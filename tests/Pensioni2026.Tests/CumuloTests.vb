@@ -151,4 +151,31 @@ Public Class CumuloTests
         Assert.Equal("", G.MtxtAnno.Text)
         G.Close()
     End Sub
+
+    <Fact>
+    Public Sub SenzaAnniDopoIl1992NonCeQuotaB_ConIl1996CeQuotaC()
+        Dim F = Calcola({1990, 1991})
+        Assert.Equal(F.EtiMensQuotaA.Text, F.EtiMensTot.Text)
+        F.Close()
+        F = Calcola({1990, 1996})
+        Assert.True(CDec(F.EtiMOntanteContributivo.Text) > 0)
+        Assert.NotEqual("", F.EtiMensQuotaC.Text)
+        F.Close()
+    End Sub
+
+    <Fact>
+    Public Sub UnaQuotaNonCalcolataNonEntraNelTotale()
+        NuovaCartella()
+        Dim F = ApriCumulo()
+        Dim Testi = Messaggi.Raccogli(Sub()
+                                          AggiungiAnno(F, 1990, 52, 20000)
+                                          ' The last year has no weeks of measure, so Quota A has no yearly salary.
+                                          AggiungiAnno(F, 2000, 52, 30000)
+                                          Scrivi(F.MtxtSettimaneMisura, "0")
+                                          F.CmdCalcola.PerformClick()
+                                      End Sub)
+        Assert.Contains(Testi, Function(Testo) Testo.Contains("Calcolo Quota A Cumulo"))
+        Assert.Equal(0.0, CDbl(F.EtiMensTot.Text))
+        F.Close()
+    End Sub
 End Class

@@ -48,6 +48,8 @@ Public Class DatiUtiliTests
         Assert.Equal(23.7778, CDbl(Calcolo.PercFineRetributivo), 3)
         ' 67 years and 1 month in 2027.
         Assert.Equal(#4/15/2027#, Calcolo.C_Possibilita.DataPensioneVecchiaia)
+        ' Past 2011 the 480 months of the 80% ceiling grow to the 528 of 2026: 80 + 48 / 6.
+        Assert.Equal(88.0F, D.TrovaPercentualeMassimaRetributivo())
     End Sub
 
     <Fact>
@@ -129,6 +131,7 @@ Public Class DatiUtiliTests
         Eta.DataSuccessivaP = #3/16/2030#
         Assert.True(Eta.FlagCalcoloSucc)
         Assert.Equal({70, 0, 0}, {CInt(Eta.Anni), CInt(Eta.Mesi), CInt(Eta.Giorni)})
+        Assert.Equal(70 * 360, CInt(Eta.GiorniTotali))
     End Sub
 
     <Fact>
@@ -139,5 +142,39 @@ Public Class DatiUtiliTests
         Assert.Equal(D.DataErrata, D.DataPensione)
         Assert.Equal(D.DataErrata, D.DataCessazioneCalcolata)
         Assert.Equal(D.DataErrata, D.DataCessazioneLavoro)
+    End Sub
+
+    <Fact>
+    Public Sub ALowerCaseSexFindsTheOldAgeDate()
+        Dim D = Compila()
+        D.Sesso = "m"
+        Assert.True(D.C_DatiUtili_Calcolo.Ricalcola())
+        Assert.Equal(#4/15/2027#, D.C_Eta.DataPensioneVecchiaia)
+        Assert.Equal(#4/15/2027#, D.C_DatiUtili_Calcolo.C_Possibilita.DataPensioneVecchiaia)
+    End Sub
+
+    <Fact>
+    Public Sub AWomansOptionIsTheLaterOfItsAgeAndServiceDates()
+        Dim D = Compila(Assunzione:="01/09/1980")
+        D.Sesso = "F"
+        Assert.True(D.C_DatiUtili_Calcolo.Ricalcola())
+        With D.C_DatiUtili_Calcolo.C_Possibilita
+            ' 35 years in 2015, 57 years of age in 2017.
+            Assert.Equal(#8/31/2015#, .Data35AnniOpzioneDonna)
+            Assert.Equal(#3/15/2017#, .DataOpzioneDonna)
+        End With
+    End Sub
+
+    <Fact>
+    Public Sub PreRoleTotalsWithoutHoursOfTheRoleTakeTheFullShare()
+        Dim Periodi As New DataTable
+        Periodi.Columns.Add("datainizio", GetType(Date))
+        Periodi.Columns.Add("datafine", GetType(Date))
+        Periodi.Columns.Add("codicetipopreruolo", GetType(String))
+        Periodi.Columns.Add("OrarioSvolto", GetType(Integer))
+        Periodi.Columns.Add("OreMansione", GetType(Integer))
+        Periodi.Rows.Add(#9/1/1980#, #8/31/1982#, "SERL", 18, 0)
+        Programma.Avvia()
+        Assert.Empty(Messaggi.Raccogli(Sub() Call New ClsServiziPreruolo().CalcolaTotali(Periodi)))
     End Sub
 End Class

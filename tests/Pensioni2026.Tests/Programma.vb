@@ -12,8 +12,9 @@ Friend Module Programma
             Pensioni_2026.Vb_AvvioPensione.CaricaDatiAvvio()
             Avviato = True
         End If
-        ' Each test starts from a new employee, as the start-up routine makes it.
+        ' Each test starts from a new employee, as the start-up routine makes it, with no salaries.
         Pensioni_2026.Vb_AvvioPensione.NuovaAnagrafe()
+        Pensioni_2026.Vb_AvvioPensione.DsRiepilogoStipendi.ImportiStipendiMensili.Clear()
         Pensioni_2026.Vb_AvvioPensione.FlagCalcolaPensione = 0
     End Sub
 End Module
