@@ -115,9 +115,10 @@ Public Class ClsCumulo
             CalcoloQuotaA_Effettuato = CalcolaQuotaA()
             CalcoloQuotaB_Effettuato = CalcolaQuotaB()
             CalcoloQuotaC_Effettuato = CalcolaQuotaC()
+            Dim QuoteCalcolate As Boolean = CalcoloQuotaA_Effettuato And CalcoloQuotaB_Effettuato And CalcoloQuotaC_Effettuato
 
             ImpMensilePensione_Tot = 0
-            If CalcoloQuotaA_Effettuato And CalcoloQuotaB_Effettuato And CalcoloQuotaC_Effettuato Then
+            If QuoteCalcolate Then
                 ImpMensilePensione_Tot += ImpMensilePensione_QuotaA
                 ImpMensilePensione_Tot += ImpMensilePensione_QuotaB
                 ImpMensilePensione_Tot += ImpMensilePensione_QuotaC
@@ -126,7 +127,7 @@ Public Class ClsCumulo
             CalcolaQuotaTotaliDiritto()
             CalcolaQuotaTotaliUtili()
 
-            Return CalcoloQuotaA_Effettuato And CalcoloQuotaB_Effettuato And CalcoloQuotaC_Effettuato
+            Return QuoteCalcolate
         Catch ex As Exception
             MostraErrore(ex, "Ricalcola Cumulo", "")
         End Try
