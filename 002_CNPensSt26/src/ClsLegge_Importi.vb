@@ -1,6 +1,3 @@
-Imports System.Data.OleDb
-Imports System.Data.DataRow
-
 ''' <summary>
 ''' Reads pay components for a role and date from the tables in Ds_Stipendi. Failures go to
 ''' MessaggioErrore, or to a message box for runtime errors.
@@ -16,8 +13,7 @@ Public Class ClsLegge_Importi
   Public DataErrata As Date = #1/1/1900#
 
   ''' <summary>
-  ''' Role codes compared with CodiceMansione. DSGA, SetPri and AiutCuoco are also used below as
-  ''' plain numbers, so changing one of them changes those results too.
+  ''' Role codes compared with CodiceMansione.
   ''' </summary>
   Const Ausil As Integer = 1
   Const AssAm As Integer = 2
@@ -51,10 +47,6 @@ Public Class ClsLegge_Importi
 
 
 
-  ''' <summary>
-  ''' The methods below write these dates as literals, so changing them here does not reach those
-  ''' checks.
-  ''' </summary>
   Friend Shared ReadOnly DataFine95 As Date = #12/31/1995#
   Friend Shared ReadOnly DataFine2001 As Date = #12/31/2001#
 
@@ -68,11 +60,11 @@ Public Class ClsLegge_Importi
     On Error GoTo L0
     Dim LivelloStip As Integer
     ImpStipendi = 0
-    If Anno + 1 <= 0 Then
+    If Anno < 0 Then
       MessaggioErrore = "Errore nella ricerca degli stipendi"
       Return 0
     End If
-    If CodiceMansione = DirigSco And DataCalcolo > #12/31/2001# Then
+    If CodiceMansione = DirigSco And DataCalcolo > DataFine2001 Then
       MessaggioErrore = "Stipendi dirigenti non presenti"
       Return 0
     End If
@@ -111,10 +103,8 @@ L0:
     vista.RowFilter = Condizione
     If vista.Count > 0 Then
       vista.Sort = "DataInizio"
-      Dim jj As Integer = vista.Count
-
-      ' The table amount is multiplied by DSGA (12): a row of 1,000 gives 12,000.
-      Return CDec(vista(jj - 1)("Importo") * DSGA)
+      ' The table amount is multiplied by 12: a row of 1,000 gives 12,000.
+      Return CDec(vista(vista.Count - 1)("Importo") * 12)
     Else
       Return 0
     End If
@@ -123,7 +113,6 @@ L0:
   Public Function VacanzAumento(ByVal DataCalcolo As Date, ByVal Classe As Integer, ByVal Mansione As Integer, ByRef CodiceTipoAumento As String, ByRef TipoAumento As String) As Decimal
     On Error GoTo L5
 
-    Dim Data As Date
     Dim importo As Decimal
     Dim LivelloStip As Integer
     MessaggioErrore = ""
@@ -140,9 +129,8 @@ L0:
     result = Ds_Stipendi.Tables("VacaAumenti").Select(Condizione, "DataInizio,Anno ASC")
 
     If result.Length > 0 Then
-      Data = result.Last()("dataInizio")
       Dim TipoAumentoLetto As String = CStr(result.Last()("TipoAumento"))
-      importo = CDec(result.Last()("Importo") * DSGA)
+      importo = CDec(result.Last()("Importo") * 12)
       CodiceTipoAumento = TipoAumentoLetto
       ' Only Au and Va get labels. AuNo still returns the amount with empty outputs. Any other
       ' code returns 0 and leaves the raw code in CodiceTipoAumento.
@@ -174,7 +162,6 @@ L5:
   Public Function ImpVacanza_Contratto(ByVal DataCalcolo As Date, ByVal Classe As Integer, ByVal Mansione As Integer, ByRef _CodiceTipo As String) As Decimal
     On Error GoTo L1
 
-    Dim Data As Date
     Dim LivelloStip As Integer
     MessaggioErrore = ""
     LivelloStip = LivelloStipendio(Mansione)
@@ -184,18 +171,13 @@ L5:
     ' Rows marked Recuperata are left out. When nothing matches, _CodiceTipo keeps the caller's
     ' value.
     Dim Condizione As String = "anno <= " & Classe & " and livello = " & LivelloStip & " and datainizio <= #" & DataCalcolo.ToString("M/dd/yyyy") & "# and dataFine >#" & DataCalcolo.ToString("M/dd/yyyy") & "# and Recuperata = false"
-    Dim CondizioneRif As String = "livello = " & LivelloStip & " and TipoAumento = 'Va'   and datainizio <= #" & DataCalcolo.ToString("M/dd/yyyy") & "# and dataFine >#" & DataCalcolo.ToString("M/dd/yyyy") & "# "
-    Dim VistaVacanza As New DataView(Ds_Stipendi.Tables("Vacanza_Contratto"))
-    VistaVacanza.RowFilter = CondizioneRif
-    VistaVacanza.Sort = "DataInizio,Anno ASC"
     Dim result() As DataRow
 
     ' Use the Select method to find all rows matching the filter.
     result = Ds_Stipendi.Tables("Vacanza_Contratto").Select(Condizione, "DataInizio,Anno ASC")
     If result.Length > 0 Then
-      Data = result.Last()("dataInizio")
       _CodiceTipo = CStr(result.Last()("TipoAumento"))
-      Return CDec(result.Last()("Importo") * DSGA)
+      Return CDec(result.Last()("Importo") * 12)
     Else
       MessaggioErrore = "Nessuna data trovata in vacanza contratto"
       Return 0
@@ -212,7 +194,7 @@ L1:
   ''' gives 144,000.
   ''' </summary>
   Public Function ImpAumentiFunz(ByVal DataCalcolo As Date, ByVal Mansione As Integer, Conta As Byte) As Decimal
-    If DataCalcolo > #12/31/1995# Then
+    If DataCalcolo > DataFine95 Then
       Return 0
     End If
     If Conta = 0 Then
@@ -247,7 +229,7 @@ L1:
   Public Function ImpAumentiStip(ByVal DataCalcolo As Date, ByVal Mansione As Integer, Conta As Byte, Optional ByVal chiamante As Integer = 0) As Decimal
 
     ' Roles not listed keep importo at 0, so they return 0.
-    If DataCalcolo > #12/31/1995# Then Return 0
+    If DataCalcolo > DataFine95 Then Return 0
     Dim importo As Long
     Select Case Mansione
       Case Ausil, ColServ
@@ -273,9 +255,9 @@ L1:
   End Function
 
   Public Function ImportiFissi(ByVal Mansione As Integer, ByVal DataCalcolo As Date) As Decimal
-    ' DateSerial(2002, 12, 31). This test must stay before the other checks, because DSGA
-    ' otherwise falls into the date range below.
-    If Mansione = DSGA And DataCalcolo >= DateSerial(2002, DSGA, SetPri) Then
+    ' This test must stay before the other checks, because DSGA otherwise falls into the date
+    ' range below.
+    If Mansione = DSGA And DataCalcolo >= DateSerial(2002, 12, 31) Then
       Return 647.79
     End If
     Select Case Mansione
@@ -284,7 +266,7 @@ L1:
     End Select
     Select Case DataCalcolo
       ' From 19 Sep 1992 to 31 Dec 1995 inclusive.
-      Case DateSerial(1992, 9, AiutCuoco) To #12/31/1995#
+      Case DateSerial(1992, 9, 19) To DataFine95
         Return 240000
       Case Else
         Return 0
@@ -358,10 +340,10 @@ L2:
   Public Function ImpFunzione(ByVal Anno As Integer, ByVal CodiceMansione As Integer, ByVal DataCalcolo As Date) As Decimal
     On Error GoTo L0
 
-    If Anno + 1 <= 0 Then
+    If Anno < 0 Then
       Return 0
     End If
-    If DataCalcolo > #12/31/1995# Then
+    If DataCalcolo > DataFine95 Then
       Return 0
     End If
     ' Has a value only from 1 Jan 1989 to 31 Dec 1995.

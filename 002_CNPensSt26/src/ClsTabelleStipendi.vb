@@ -1,6 +1,3 @@
-Imports System.Data.OleDb
-Imports System.Data.DataRow
-
 ''' <summary>
 ''' The base class builds the ImportiPosizioniEconomiche schema when constructed. No rows are loaded
 ''' here.
