@@ -19,12 +19,8 @@ Public Class ClsTasseBuonuscita
     ''' </summary>
     Public Function Calcola()
         Dim Importo As Decimal
-        Dim DateIrpef As DataTable
 
         Try
-            Dim Tabella As DataTable
-            Tabella = DsArchiviIrpef.Tables("TabDateIrpef")
-            DateIrpef = DsArchiviIrpef.Tables("TabAliquoteIrpef")
             Importo = Importo_Irpef(DataCalcolo, ImportoRiferimento, DsArchiviIrpef.Tables("TabDateIrpef"), DsArchiviIrpef.Tables("TabAliquoteIrpef"), PercMax, MessaggioErrore, ValoreErrato)
 
             ImportoIrpefTFS = Math.Round(Importo, 2)
