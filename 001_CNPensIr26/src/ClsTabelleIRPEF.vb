@@ -195,7 +195,7 @@ Public Class ClsTabelleIRPEF
                                            15000, 28000, 50000, 1000000000, _
                                            28000, 50000, 1000000000, _
                                            28000, 50000, 1000000000}
-        Dim Aliquote() As String = {10, 22, 27, 34, 41, 46, 10, 22, 27, 34, 41, 46, 10, 22, 27, 34, 41, 46, _
+        Dim Aliquote() As Single = {10, 22, 27, 34, 41, 46, 10, 22, 27, 34, 41, 46, 10, 22, 27, 34, 41, 46, _
                                     18.5, 26.5, 33.5, 39.5, 45.5, 18.5, 25.5, 33.5, 39.5, 45.5, _
                                     18, 24, 32, 39, 45, 18, 24, 32, 39, 45, _
                                     23, 29, 31, 39, 45, 23, 33, 39, 43, _
@@ -205,7 +205,7 @@ Public Class ClsTabelleIRPEF
         ' same period: 28000 × 23% = 6440 at the second bracket, and 6440 + 22000 × 33% = 13700 at
         ' the third. Adding the bracket rate on the excess over its start then gives, for 60000,
         ' 13700 + 9999.99 × 43% = 18000 to the cent.
-        Dim ImpostaMax() As String = {0, 720000, 2304000, 6516000, 16716000, 53616000, 0, 720000, 2304000, 6516000, 16716000, 53616000, _
+        Dim ImpostaMax() As Decimal = {0, 720000, 2304000, 6516000, 16716000, 53616000, 0, 720000, 2304000, 6516000, 16716000, 53616000, _
                                       0, 720000, 2304000, 6516000, 16716000, 53616000, 0, 2775000, 6750000, 16800000, 46425000, _
                                       0, 3700000, 6250000, 16300000, 45925000, 0, 3600000, 6000000, 15600000, 44850000, 0, _
                                       1859, 3099, 8057, 23163, 0, 3450, 7510, 8626, 23212, 0, 5980, 8455, 34390, _
@@ -496,8 +496,6 @@ Public Class ClsTabelleIRPEF
         ' DataInizio and DataFine are paired by index, with exactly one deduction row per period.
         Dim DataInizio() As Date = {#1/1/1994#, #1/1/1995#, #1/1/1997#, #1/1/1999#, #1/1/2000#}
         Dim DataFine() As Date = {#12/31/1994#, #12/31/1996#, #12/31/1998#, #12/31/1999#, #12/31/2001#}
-        Dim DataInizioArray() As DateTime = {DataInizio(0), DataInizio(1), DataInizio(2), DataInizio(3), DataInizio(4)}
-        Dim DataFineArray() As DateTime = {DataFine(0), DataFine(1), DataFine(2), DataFine(3), DataFine(4)}
 
         ' Dim X(4) declares five elements (upper bound 4), all zero, so every child row gets a 0
         ' to 0 amount range. The loop count of five matches the five dates and five deductions.
@@ -516,8 +514,8 @@ Public Class ClsTabelleIRPEF
         For I As Int32 = 0 To ImportoInizio.Count - 1
             Dim Riga As DataRow = TabDetrazioniFigli.NewRow()
             With Riga
-                .Item("DataInizio") = DataInizioArray(I)
-                .Item("DataFine") = DataFineArray(I)
+                .Item("DataInizio") = DataInizio(I)
+                .Item("DataFine") = DataFine(I)
                 .Item("ImportoIniziale") = ImportoInizio(I)
                 .Item("ImportoFinale") = ImportoFine(I)
                 .Item("ImportoDetrazione") = detrazione(I)
