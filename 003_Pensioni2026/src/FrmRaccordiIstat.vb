@@ -28,17 +28,11 @@ Public Class FrmRaccordiIstat
         Calcola()
     End Sub
     Private Sub Calcola()
-        Dim AnnoIn As String
-        Dim AnnoFin As String
-
         Try
-            AnnoIn = MtxtAnnoIn.Text
-            AnnoFin = MtxtAnnoFin.Text
-
             ' A blank or partly typed year keeps the mask's prompt characters in Text, so Parse
             ' throws and the catch below shows the error instead of computing.
-            Dim AnnoNumeroIn As Integer = Integer.Parse(AnnoIn)
-            Dim AnnoNumeroFin As Integer = Integer.Parse(AnnoFin)
+            Dim AnnoNumeroIn As Integer = Integer.Parse(MtxtAnnoIn.Text)
+            Dim AnnoNumeroFin As Integer = Integer.Parse(MtxtAnnoFin.Text)
 
             If CkAnnoBase93.Checked = False Then
                 Call Vb_Istat.Calcola_Coef_QuotaB(AnnoNumeroIn, AnnoNumeroFin, False, False)
