@@ -33,11 +33,7 @@ Partial Public Class FrmCumulo
     End Sub
 
     Private Sub CmdAzzera_Click(sender As Object, e As EventArgs) Handles CmdAzzera.Click
-        Dim MsgResult As MsgBoxResult
-
-        MsgResult = MsgBox("Cancello Gli archivi?", MsgBoxStyle.YesNo, "Attenzione")
-
-        If MsgResult = MsgBoxResult.Yes Then
+        If MsgBox("Cancello Gli archivi?", MsgBoxStyle.YesNo, "Attenzione") = MsgBoxResult.Yes Then
             ' Removes every row from the table in memory only; nothing is saved here.
             DsCumulo.Tables("_tabellaImportiCumulo").Clear()
         End If
@@ -65,10 +61,8 @@ Partial Public Class FrmCumulo
         End Try
     End Sub
     Private Sub CmdElimina_Click(sender As Object, e As EventArgs) Handles CmdElimina.Click
-        Dim Msg As String
-        Msg = "Elimino il dato corrente" & Chr(13) & "Impossibile annullare" & Chr(13) & "Procedo?"
         ' Any answer other than OK, including closing the box, leaves the record in place.
-        If MsgBox(Msg, MsgBoxStyle.OkCancel, "Attenzione") <> MsgBoxResult.Ok Then Return
+        If MsgBox("Elimino il dato corrente" & Chr(13) & "Impossibile annullare" & Chr(13) & "Procedo?", MsgBoxStyle.OkCancel, "Attenzione") <> MsgBoxResult.Ok Then Return
         BdsImporti.RemoveCurrent()
 
     End Sub
