@@ -1,4 +1,3 @@
-Imports VbClassiPensione
 Public Class Cls_DatiUtili_CalcoloPossibilita
     Inherits Cls_DatiUtili_RisultatiPossibilita
     Friend T_RequisitiPensioneVecchiaia As DataTable
