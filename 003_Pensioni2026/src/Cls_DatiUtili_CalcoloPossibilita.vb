@@ -110,7 +110,6 @@ Public Class Cls_DatiUtili_CalcoloPossibilita
                 Return False
             End If
             Dim DataNascita As Date = C_Eta.Datanascita
-            Dim SettoreLavoro As String = FlagSettoreLavoro
             Dim AnnoRif As Integer = 1900
             Dim Value_FOUND As Boolean = False
             For Each DrTmp As DataRow In T_RequisitiPensioneVecchiaia.Rows
@@ -336,7 +335,6 @@ Public Class Cls_DatiUtili_CalcoloPossibilita
             Dim giorniperpensione As Integer = TotGG - GiorniTot_FineRuolo
             CalcDataDaGiorniTot(DataFineRuolo, giorniperpensione, Data35AnniOpzioneDonna, False)
             Dim FlagTipoLavoro As Integer = Me.FlagTipoLavoro
-            Dim _LimiteEtaOpzioneFemminile = 60 - _NumeroFigliOpzioneDonna2023
             Dim DataNascita As Date = C_Eta.Datanascita
             ' Only work types 1 and 2 get an option date; other types return True with the dates
             ' left not available.
@@ -381,10 +379,8 @@ Public Class Cls_DatiUtili_CalcoloPossibilita
     Private Function EldazaTrovaData35AnniOpzioneDonna(ByRef _Data35Anni As Date) As Boolean
         Dim _DataRuolo As Date = DateSerial(2015, 12, 31)
         Dim _ServiziTotGGSopp As Integer = 12586
-        Dim countTentativi As Integer
         Dim Data35Anni As Date = DataErrata
         Do
-            countTentativi = 0
             Dim tmpGG As Integer = 0
             Dim tmpAA As Integer = 0
             Dim tmpMM As Integer = 0
@@ -481,14 +477,10 @@ Public Class Cls_DatiUtili_CalcoloPossibilita
                     ' If several rows share the year, the last one is used.
                     Dim DrRows_index As Integer = DrRows.Length - 1
 
-                    Dim Anno_t As Integer = DrRows(DrRows_index).Item("Anno")
-
                     result = DrRows(DrRows_index).Item("MesiUomoTotale_A")
 
                 ElseIf UCase(Sesso) = "F" Then
                     Dim DrRows_index As Integer = DrRows.Length - 1
-
-                    Dim Anno_t As Integer = DrRows(DrRows_index).Item("Anno")
 
                     result = DrRows(DrRows_index).Item("MesiDonnaTotale_A")
 
