@@ -162,30 +162,29 @@ Public Class Cls_DatiUtili_CalcoloPossibilita
         Dim TotGG As Integer = C_TotaleGiorni.GiorniTot_FineAnno_Cumulo
         ' Contribution days become months of 30 days, and a remainder over 16 days counts as a
         ' full month, e.g. 12,017 days = 400 months + 17 days -> 401.
-        Dim MesiMancanti As Integer = TotGG \ 30
+        Dim MesiMaturati As Integer = TotGG \ 30
         If (TotGG Mod 30) > 16 Then
-            MesiMancanti += 1
+            MesiMaturati += 1
         End If
         Dim CountError As Integer = 0
         ' The search starts at year end with the months held then, moving a year at a time until
         ' the months held are at most 12 above that year's requirement.
         Dim DataTmp As Date = DataFineAnno
-        Dim anni As Integer = MesiMancanti
 
         Do
             Dim MesiRichiestiTmp As Integer = MesiRichiestiPensioneAnticipata_Tabella(DataTmp, _Sesso)
 
-            If anni < MesiRichiestiTmp Then
+            If MesiMaturati < MesiRichiestiTmp Then
                 DataTmp = DataTmp.AddYears(1)
-                anni += 1 * 12
-            ElseIf (anni - MesiRichiestiTmp) > 12 Then
+                MesiMaturati += 1 * 12
+            ElseIf (MesiMaturati - MesiRichiestiTmp) > 12 Then
                 DataTmp = DataTmp.AddYears(-1)
-                anni += (-1) * 12
+                MesiMaturati += (-1) * 12
             Else
                 ' Here the months held are between 0 and 12 over the requirement, so the date
                 ' moves back by the surplus, e.g. 31/12/2027 with 504 held and 502 required ->
                 ' 31/10/2027.
-                DataPensioneAnticipata = DataTmp.AddMonths(MesiRichiestiTmp - anni)
+                DataPensioneAnticipata = DataTmp.AddMonths(MesiRichiestiTmp - MesiMaturati)
                 Exit Do
             End If
             CountError += 1
