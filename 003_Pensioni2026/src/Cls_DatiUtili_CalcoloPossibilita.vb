@@ -221,11 +221,9 @@ Public Class Cls_DatiUtili_CalcoloPossibilita
             Me.DataPensioneQuota100 = DataErrata
             Dim DataFineRuolo As Date = C_Tab_Valori.DataTermineRuolo(True)
             Dim GiorniTot_FineRuolo As Integer = C_TotaleGiorni.GiorniTot_FineRuolo
-            Dim TotGG As Integer
             ' 38 years on a 360-day year = 13,680 days; the days still missing after the
             ' end-of-role date give the date the contribution is reached.
-            TotGG = 38 * 360
-            Dim giorniperpensione As Integer = TotGG - GiorniTot_FineRuolo
+            Dim giorniperpensione As Integer = 38 * 360 - GiorniTot_FineRuolo
             Dim PensioneQuota100Tmp As Date = Nothing
             CalcDataDaGiorniTot(DataFineRuolo, giorniperpensione, PensioneQuota100Tmp, False)
             ' The later of the contribution date and the 62nd birthday.
@@ -253,9 +251,7 @@ Public Class Cls_DatiUtili_CalcoloPossibilita
             Me.DataPensioneQuota102 = DataErrata
             Dim DataFineRuolo As Date = C_Tab_Valori.DataTermineRuolo(True)
             Dim GiorniTot_FineRuolo As Integer = C_TotaleGiorni.GiorniTot_FineRuolo
-            Dim TotGG As Integer
-            TotGG = 38 * 360
-            Dim giorniperpensione As Integer = TotGG - GiorniTot_FineRuolo
+            Dim giorniperpensione As Integer = 38 * 360 - GiorniTot_FineRuolo
             Dim PensioneQuota102Tmp As Date = Nothing
             CalcDataDaGiorniTot(DataFineRuolo, giorniperpensione, PensioneQuota102Tmp, False)
             ' Quota 102 needs the same 38 years but age 64.
@@ -284,10 +280,8 @@ Public Class Cls_DatiUtili_CalcoloPossibilita
             Me.DataPensioneQuota103_Contributivo = DataErrata
             Dim DataFineRuolo As Date = C_Tab_Valori.DataTermineRuolo(True)
             Dim GiorniTot_FineRuolo As Integer = C_TotaleGiorni.GiorniTot_FineRuolo
-            Dim TotGG As Integer
             ' 41 years = 14,760 days on a 360-day year.
-            TotGG = 41 * 360 '  quota 62 e 41 anni
-            Dim giorniperpensione As Integer = TotGG - GiorniTot_FineRuolo
+            Dim giorniperpensione As Integer = 41 * 360 - GiorniTot_FineRuolo '  quota 62 e 41 anni
             Dim PensioneQuota103Tmp As Date = Nothing
             CalcDataDaGiorniTot(DataFineRuolo, giorniperpensione, PensioneQuota103Tmp, False)
             If PensioneQuota103Tmp > C_Eta.Data62Anni Then
@@ -328,10 +322,8 @@ Public Class Cls_DatiUtili_CalcoloPossibilita
             End If
             Dim DataFineRuolo As Date = C_Tab_Valori.DataTermineRuolo(True)
             Dim GiorniTot_FineRuolo As Integer = C_TotaleGiorni.GiorniTot_FineRuolo
-            Dim TotGG As Integer
             ' 35 years = 12,600 days; the year they are reached picks the age required.
-            TotGG = 35 * 360
-            Dim giorniperpensione As Integer = TotGG - GiorniTot_FineRuolo
+            Dim giorniperpensione As Integer = 35 * 360 - GiorniTot_FineRuolo
             CalcDataDaGiorniTot(DataFineRuolo, giorniperpensione, Data35AnniOpzioneDonna, False)
             Dim FlagTipoLavoro As Integer = Me.FlagTipoLavoro
             Dim DataNascita As Date = C_Eta.Datanascita
