@@ -20,14 +20,12 @@ Public Class Cls_DatiUtili_PartTime
 	Friend Function Ricalcola() As Boolean
 		Dim Strmsg As String = ""
 		Dim stato As Int16 = 0
-		Dim CessDa As Integer
 
 		' CalcoloEffettuato stays False if anything throws, so the return value tells the caller
 		' whether the outputs can be used.
 		CalcoloEffettuato = False
 		Call MsgBar(Strmsg, stato)
 
-		CessDa = 0
 		Try
 			' Reset first, so a run with FlagPartTime off leaves zeros instead of the previous
 			' figures.
@@ -157,7 +155,6 @@ Public Class Cls_DatiUtili_PartTime
 		Dim GiorniDiff As Integer
 		Dim DUltimoMese As Date
 		Dim DEnd As Date
-		Dim RapOre As Single
 		DsCalcoli.Tables("DatiOreGiorno").Clear()
 
 		If DsArcPensDip.Tables("ServiziRuolo").Rows.Count = 0 Then
@@ -225,13 +222,11 @@ Public Class Cls_DatiUtili_PartTime
 		End Try
 
 		Dim c As Single = -1
-		Dim primomese As Boolean = False
 		Dim rriga As DataRow
 		' c ends on the first period that starts after DFine, or on the last period if none does.
 		For Each rriga In IstAnno.ToTable.Rows
 			c = c + 1
 			If rriga("DataINizio") > DFine Then
-				primomese = True
 				Exit For
 			End If
 		Next
@@ -280,7 +275,6 @@ Public Class Cls_DatiUtili_PartTime
 		IstAnno.RowFilter = PP  'da tenere solo il retributivo (non più del contributivo)
 		Dim istanno1 As Integer = 1
 		Dim righe As Integer = IstAnno.Count
-		Dim ultima As Integer = righe - 1
 		Try
 			Dim IndO As Integer = 0
 			Do
@@ -344,20 +338,11 @@ Public Class Cls_DatiUtili_PartTime
 					End If
 				End If
 				Dim Giornitot As Long
-				Dim ui As Integer = 0
 				Call CalcDiffDate(DUltimoMese, DEnd.AddDays(-istanno1), AnniDiff, MeseDiff, GiorniDiff, False, 0)
 				Giornitot = (AnniDiff * 360) + (MeseDiff * 30) + GiorniDiff
 				' (istanno1=1 è un modo per impedire che, in caso di passaggio
 				'da Anno retributivo a contributivo, non vada ad interferire il Contributivo nel part-time
 				' e annullare il diritto dell'anno retirubitvo
-				Dim ff As Long
-				Dim gg As Long = (Giornitot * oreEquiv_PT)
-				ff = (Giornitot * oreEquiv)
-				If ff > 0 Then
-					RapOre = gg / ff
-				Else
-					RapOre = 1
-				End If
 
 				' Empty or reversed segments write no row.
 				If DEnd > DUltimoMese Then
