@@ -18,13 +18,10 @@ Public Class Cls_DatiUtili_PartTime
 	Friend DataFineRetributivo As Date
 
 	Friend Function Ricalcola() As Boolean
-		Dim Strmsg As String = ""
-		Dim stato As Int16 = 0
-
 		' CalcoloEffettuato stays False if anything throws, so the return value tells the caller
 		' whether the outputs can be used.
 		CalcoloEffettuato = False
-		Call MsgBar(Strmsg, stato)
+		Call MsgBar("", 0)
 
 		Try
 			' Reset first, so a run with FlagPartTime off leaves zeros instead of the previous
@@ -212,11 +209,7 @@ Public Class Cls_DatiUtili_PartTime
 				IstAnno.Table.AcceptChanges()
 			End If
 		Catch ex As DuplicateNameException
-			Dim strmsg As String
-			Dim stato As Short
-			strmsg = "Data Immissione in ruolo presente"
-			stato = 0
-			MsgBar(strmsg, stato)
+			MsgBar("Data Immissione in ruolo presente", 0)
 		Catch ex As Exception
 			Call MostraErrore(ex, " Inserimento data Immissione - Errore in calcolo part-time", "")
 		End Try
@@ -257,11 +250,7 @@ Public Class Cls_DatiUtili_PartTime
 
 		' At least a start row and an end row are needed to form a segment.
 		If IstAnno.Count <= 1 Then
-			Dim strmsg As String
-			Dim stato As Short
-			strmsg = "Calcolo ore partime: Errore, Mancano i dati di carriera"
-			stato = 0
-			MsgBar(strmsg, stato)
+			MsgBar("Calcolo ore partime: Errore, Mancano i dati di carriera", 0)
 
 
 			Return False
