@@ -55,10 +55,7 @@ Partial Public Class Cls_DatiUtili_CalcoloMisura
     Friend Function Ricalcola() As Boolean
         CalcoloEffettuato = False
 
-        Dim TestoBarra As String = ""
-        Dim MaxBarra As Int16 = 0
-
-        MsgBar(TestoBarra, MaxBarra)
+        MsgBar("", 0)
 
 
         Try
