@@ -59,7 +59,6 @@ Partial Public Class Cls_DatiUtili_CalcoloMisura
 
 
         Try
-            Dim k As Integer = 0
             If Not SuddividiInPeriodi() Then Return False
             If Not CalcolaPercentualiPensione() Then Return False
             CalcoloEffettuato = True
@@ -233,8 +232,6 @@ Partial Public Class Cls_DatiUtili_CalcoloMisura
     Private Function EldazaAggiorna_RigaDatiUtiliPensione() As Boolean
 
         Try
-            Dim Filtro As String = "C1"
-
             If TabellaDatiUtili.Rows.Count = 0 Then
 
                 RigaDatiUtiliPensione = TabellaDatiUtili.Rows.Add()
