@@ -133,15 +133,10 @@ Public Class Cls_DatiUtili_CalcoloServizi
     End Sub
 
     Private Sub Calcola_Ricongiunzione(C_Ricon As Cls_DatiUtili_ValutaServizio)
-        Dim Datanascita As Integer
-        Dim Mm As Integer
-
         DataInizioRicongiunzione = DataInizioPreRuolo
         If C_Tab_Valori.GiorniTotaliRicongiunzione_Pens <= 0 Then
             C_Ricon.FlagValidoPensione = False
         Else
-            Datanascita = DataInizioPreRuolo.Year - (C_Tab_Valori.C_Valori(7).Anni + 1)
-            Mm = C_Tab_Valori.GiorniTotaliRicongiunzione_Pens \ 30
             ' Days become whole 30-day months plus one. Example: 400 days gives 400\30 = 13, so it
             ' moves 14 months back from the pre-permanent start.
             DataInizioRicongiunzione = DataInizioPreRuolo.AddMonths(-(((C_Tab_Valori.GiorniTotaliRicongiunzione_Pens \ 30) + 1)))
@@ -265,7 +260,6 @@ Public Class Cls_DatiUtili_CalcoloServizi
     Private Sub CalcoloDatiInizioRuolo(_DataCor As Date)
 
         C_Totale.GiorniTot_InizRuolo = 0
-        Dim Aa As Integer = 0
         Dim Tipo As Short = -32768
 
         Call VbClassiPensione.TrovaIndiceFinale(Tipo, DataInizioRuolo)
