@@ -47,9 +47,7 @@ Public Class Cls_DatiUtili_CalcoloServizi
 
         Try
             Dim errore As Integer = 0
-            Dim Controllo_Errori As Boolean = ControllaEsattezzadati(errore)
-
-            If Not Controllo_Errori Then
+            If Not ControllaEsattezzadati(errore) Then
                 VBGenerali.MsgBar("I dati utili a pensione sembrano errati", 0)
                 Return CalcoloEffettuato
             End If
