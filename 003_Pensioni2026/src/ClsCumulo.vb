@@ -183,7 +183,7 @@ Public Class ClsCumulo
         ImpMensilePensione_QuotaA = Decimal.MinValue
 
         Try
-            Dim AnnoMinima, AnnoMassima As Integer
+            Dim AnnoMinima As Integer
             Dim ImpRetrAnnoCorrente_Euro, ImpPerc18 As Decimal
             Dim ImportoComplessivoAnnuo As Decimal
             Dim ImpAnnuoUltimoStipendio As Decimal
@@ -372,14 +372,11 @@ Public Class ClsCumulo
 
             _MontanteFinale = Decimal.MinValue
 
-            Dim DrImpCorrente, DrImpPrecedente, DrMontante As DataRow, Indice, y, AnnoMinimoImporto As Integer
+            Dim Indice, y, AnnoMinimoImporto As Integer
             Dim CodiceDip As String
-            Dim Montante, MontanteCorrente As Decimal
-            Dim FiltroImp, FiltroImpPrec As String
+            Dim Montante As Decimal
             CodiceDip = CodiceDipende
             Montante = MontanteContributivo
-
-            FiltroImp = "Anno > 0"  'E' così perchè si adatta a entrambe le tabelle emolument e quella effettiva 
 
 
             ' Throws if no row has Anno >= 1995, because Min returns DBNull. The outer catch then
@@ -459,8 +456,6 @@ Public Class ClsCumulo
         _TabImportiMedi.Clear()
         ' With no year after 1992 the table stays empty, and Quota B takes its zero branch.
         If _TabellaEmolumenti.Select("Anno >1992").Length = 0 Then Return False
-        Dim Indice As Integer
-        Dim ImpRetr As Decimal
         Dim IstatMassimo As Single
         Dim i As Integer
         Dim NewR As DataRow
@@ -475,9 +470,7 @@ Public Class ClsCumulo
         AnnoMin = _TabellaEmolumenti.Compute("Min(Anno)", "Anno >1992")
         AnnoMinB = AnnoMin
         AnnoMaxB = AnnoMax
-        Dim Campionefinale, CampioneProgressivo As Decimal
-
-        Indice = 0
+        Dim Campionefinale As Decimal
 
         For i = AnnoMin To AnnoMax
             Dim F As String
@@ -578,9 +571,6 @@ Public Class ClsCumulo
         Dim Differenza As Double = 35 - CoeffC * 15 * 12
         Dim Mesi92 As Double = CoeffA
         Dim MesiSuccessivi92 As Double = (CoeffB - CoeffA) * Mesi95
-        Dim Mesi20 As Double = 0
-        Dim MesiSuccessivi20 As Double = 0
-        Dim Mesi18 As Integer = 0
 
         Dim FinoA1120 As Single
         Dim Oltre1120 As Single
@@ -653,7 +643,7 @@ Public Class ClsCumulo
         Finally
             CnStipendi.Close()
         End Try
-        Dim AnnoMinimoIstat, AnnoMassimoIstat, AnnoCorrente As Integer
+        Dim AnnoMinimoIstat, AnnoMassimoIstat As Integer
         ' ORDER BY Anno makes the first and last rows the year range, and out-of-range years are
         ' clamped to it. An empty table throws here, outside the Try.
         AnnoMinimoIstat = DsLocal.Tables("AliquotaContributiva").Rows(0)("Anno")
