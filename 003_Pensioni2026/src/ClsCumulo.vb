@@ -183,7 +183,7 @@ Public Class ClsCumulo
         ImpMensilePensione_QuotaA = Decimal.MinValue
 
         Try
-            Dim AnnoMinima As Integer
+            Dim AnnoMassima As Integer
             Dim ImpRetrAnnoCorrente_Euro, ImpPerc18 As Decimal
             Dim ImportoComplessivoAnnuo As Decimal
             Dim ImpAnnuoUltimoStipendio As Decimal
@@ -220,12 +220,12 @@ Public Class ClsCumulo
                 GiorniMisura92 = 0
                 PercRet_Quota_A = 0.0F
             End If
-            ' Despite its name, AnnoMinima holds the latest year. The preferred source is the rows
+            ' The preferred source is the rows
             ' with CodiceTipoContribuzione > 0, and the full list is used only when none exist.
-            AnnoMinima = Dsorgente.Compute("Max(Anno)", "Anno >1900")
-            Dim Filter1 As String = "Anno = " & AnnoMinima
+            AnnoMassima = Dsorgente.Compute("Max(Anno)", "Anno >1900")
+            Dim Filter1 As String = "Anno = " & AnnoMassima
 
-            AnnoUltimoStipendio = AnnoMinima
+            AnnoUltimoStipendio = AnnoMassima
 
             ImpRetrAnnoCorrente_Euro = Dsorgente.Compute("Sum(ImpRetrAnnoCorrente_Euro)", Filter1)
             ImpPerc18 = Dsorgente.Compute("Sum(ImpPerc18)", Filter1)
@@ -236,7 +236,7 @@ Public Class ClsCumulo
             ' returns False.
             ImpAnnuoUltimoStipendio = ImportoComplessivoAnnuo * 52 / SettimaneUltimoStipendio
 
-            PercIstatAnnoStip = Vb_Istat.Indice_IstatRivalutato(AnnoMinima, 0, 0)
+            PercIstatAnnoStip = Vb_Istat.Indice_IstatRivalutato(AnnoMassima, 0, 0)
             PercIstatAnnoPens = Vb_Istat.Indice_IstatRivalutato(DataPensione.Year - 1, 0, 0)
             ' Revaluation ratio runs from the salary year to the year before the pension year. For
             ' example, index 110 over 100 gives 1.1, so 52000 becomes 57200. At 20 percent that is
