@@ -23,8 +23,8 @@ Public Class ClsCumulo
     Friend CalcoloQuotaC_Effettuato As Boolean = False
 
     Friend CodiceDipende As String
-    Friend DataCessazione As Date = #1/1/1900#
-    Friend DataPensione As Date = #1/1/1900#
+    Friend DataCessazione As Date = DataErrata
+    Friend DataPensione As Date = DataErrata
 
     Friend Flag18 As Boolean = False
     Friend AnnoPensione As Integer = -2000
