@@ -119,14 +119,12 @@ Public Class ClsMontanteContributivo
 		Dim ImpRetrAnnoCorrente As Decimal
 		Dim ImpRetrAnnoCorrente18 As Decimal
 		Dim Indice As Integer
-		Dim modifica18 As Integer
 		Dim annocurrent As Integer
 		Dim AnnoContributivo As Integer
 		Dim filtro As String
 		Dim PIL As Single
 		Dim DataF As Date
 		Dim DataI As Date
-		Dim Perc18 As Single
 		Dim AliqCont As Single
 		Dim MontanteAnnoCorr As Decimal
 		Dim Montante As Decimal
@@ -141,17 +139,12 @@ Public Class ClsMontanteContributivo
 		Montante = Montanteiniziale
 		DsPensione.MontanteContributivo.Rows.Clear()
 		Try
-			modifica18 = DataInizioContributivo.Month
 			AnnoContributivo = DatiAnagrafe.DataCessazioneLavoro.Year
 			Indice = 0
 			DataI = DataInizioContributivo
 			DataF = DataCessazione
 			annocurrent = DataI.Year
 
-			Perc18 = 0
-			If DatiAnagrafe.Flag18_Contributivo = True Then
-				Perc18 = 0.18
-			End If
 			If Montante < 0 Then
 				Montante = 0
 			End If
