@@ -220,17 +220,14 @@ Public Class ClsCalcolo_Pensione
             _DataImmissioneEconomica = Vb_AvvioPensione.DatiAnagrafe.DataImmissioneEconomica
 
             DataPensione = _DateAndTime
-            _ApplicationDate = _ApplicationDate
 
             ' Always set here, so the contributory amount below is always scaled by 12/13 in this
             ' method.
             Vb_AvvioPensione.FlagContributivo12_13 = True
 
             ' Dati Anagrafe
-            Dim _Sesso As String
             Dim _CodiceTipoPensione As String
 
-            Dim _OrfanoGuerra As Boolean
             Dim _OpzioneTuttoContributivo As Boolean
             Dim _OpzioneQuota103 As Boolean
 
@@ -238,16 +235,12 @@ Public Class ClsCalcolo_Pensione
             Dim _DataInizioContributivo As Date
             Dim _DataFineRetributivo As Date
 
-            ' Dati Anagrafe - Servizi
-            Dim _DataInizioPreRuolo As Date
-
 
             Dim _Fine92PercAreaC As Single
             Dim _Fine95Perc As Single
             Dim _Fine2011Perc As Single
 
 
-            Dim _PercFineRetributivo As Single
             Dim _PercFineRetributivoAreaC As Single
 
             Dim _DiffPercPensFinRet_92 As Single
@@ -263,23 +256,18 @@ Public Class ClsCalcolo_Pensione
             Dim _DataCalcolo As Date
             Dim _CodiceTipoCalcoloPensione As String
 
-            _Sesso = Vb_AvvioPensione.DatiAnagrafe.Sesso
             _CodiceTipoPensione = Vb_AvvioPensione.DatiAnagrafe.CodiceTipoPensione
 
-            _OrfanoGuerra = Vb_AvvioPensione.DatiAnagrafe.OrfanoGuerra
             _OpzioneTuttoContributivo = Vb_AvvioPensione.DatiAnagrafe.OpzioneTuttoContributivo
             _OpzioneQuota103 = Vb_AvvioPensione.DatiAnagrafe.OpzioneQuota103
 
             _DataInizioContributivo = Vb_AvvioPensione.DatiAnagrafe.DataInizioContributivo
             _DataFineRetributivo = Vb_AvvioPensione.DatiAnagrafe.DataFineRetributivo
-            _DataInizioPreRuolo = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.C_Servizi.DataInizioPreRuolo
 
 
             _Fine92PercAreaC = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.C_Misura.Fine92Perc
             _Fine95Perc = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.C_Misura.Fine95Perc
             _Fine2011Perc = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.C_Misura.Fine2011Perc
-
-            _PercFineRetributivo = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.PercFineRetributivo
 
             _PercFineRetributivoAreaC = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.PercFineRetributivo
 
@@ -368,8 +356,6 @@ Public Class ClsCalcolo_Pensione
             If Not ControllaPossibileAndarePensione(_DateAndTime, _CodiceTipoPensione, NomeTipoPensione, PossibilitaPensione, PensioneConQuota103) Then Return False
 
 
-            Dim _AnnoPensione As Integer
-            Dim _MesiRetributivi As Integer
             Dim _AnniRetributivi As Integer
 
             Dim _AnniPensione As Integer
@@ -377,13 +363,10 @@ Public Class ClsCalcolo_Pensione
             Dim _MesiTotaliPensione As Integer
             Dim _MesiTotaliPensione92 As Integer
             Dim _MesiTotaliPensione95 As Integer
-            Dim _MesiTotaliPensione2011 As Integer
 
             Dim _ContingenzaFinaleQuotaA As Decimal
             Dim _MontanteInabilita As Decimal
 
-            _AnnoPensione = _DateAndTime.Year
-            _MesiRetributivi = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.MesiPensione_Fine95
             _AnniRetributivi = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.AnniPensione_Fine95
 
             _AnniPensione = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.AnniPensione_DataPensione
@@ -391,10 +374,9 @@ Public Class ClsCalcolo_Pensione
             ' give 34 * 12 + 7 = 415.
             _MesiTotaliPensione = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.AnniPensione_DataPensione * 12 + Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.MesiPensione_DataPensione
 
-            ' Service up to the end of 1992, 1995 and 2011, each turned into months the same way.
+            ' Service up to the end of 1992 and 1995, each turned into months the same way.
             _MesiTotaliPensione92 = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.C_Misura.Fine92Anni * 12 + Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.C_Misura.Fine92Mesi
             _MesiTotaliPensione95 = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.C_Misura.Fine95Anni * 12 + Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.C_Misura.Fine95Mesi
-            _MesiTotaliPensione2011 = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.C_Misura.Fine2011Anni * 12 + Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.C_Misura.Fine2011Mesi
 
 
             _ContingenzaFinaleQuotaA = 0
@@ -414,7 +396,6 @@ Public Class ClsCalcolo_Pensione
             If _CodiceTipoPensione = "InT" Then
 
                 Dim _MesiMancantiPensione As Integer
-                Dim _DataInizialeInabilita As Date
                 Dim _ImpMedInabContributivo As Decimal
                 Dim _AnniRiferimento_Eta As Integer
 
@@ -427,7 +408,6 @@ Public Class ClsCalcolo_Pensione
                 End If
 
                 _MesiMancantiPensione = 0
-                _DataInizialeInabilita = DataErrata
                 _ImpMedInabContributivo = 0
 
 
@@ -533,13 +513,8 @@ Public Class ClsCalcolo_Pensione
             ' Calcolo della quota A
             '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
 
-            Dim _StipendioQuotaAMedio As Decimal = 0
-            Dim _ImpFineTotalePensioneMassima As Decimal = 0
-
             Dim _PercentualeQuotaAFine2011 As Single = 0
             Dim _PercentualeQuotaA As Single = 0
-
-            Dim _ImpMedio As Decimal = 0
 
             ' Calcolo la pensione  Quota B
 
@@ -554,12 +529,7 @@ Public Class ClsCalcolo_Pensione
                 ' and T go straight to the contributory part.
                 If _CodiceTipoCalcoloPensione = "R" Or _CodiceTipoCalcoloPensione = "M" Then
 
-                    Dim _ImpIISQuotaA As Decimal = 0
-
                     Dim _DataInizialeMedio As Date = DataErrata
-
-                    Dim _ImpFineTotalePensione As Decimal = ValoreErrato
-                    Dim _ImpFineTotalePensione2011 As Decimal = ValoreErrato
 
                     Dim _MesiPensione992 As Integer = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.MesiDa92
 
@@ -698,17 +668,11 @@ Public Class ClsCalcolo_Pensione
 
             If _ApplicationDate < New Date(2001, 12, 31) Then
                 _TotaleMontanteContributivo = _MontanteContributivo / 1936.27 + _MontanteInabilita
-                _ImpFineTotalePensioneMassima = _ImpFineTotalePensioneMassima / 1936.27
             End If
-
-            Dim _MesiDetrazionePens As Integer
-
-            _MesiDetrazionePens = _EtaMesiData
 
             If _EtaAnniData < 57 And _CodiceTipoPensione = "InM" Then
 
                 _EtaAnniAnnoPensione = 57
-                _MesiDetrazionePens = 0
 
             End If
 
@@ -831,8 +795,6 @@ Public Class ClsCalcolo_Pensione
             Vb_AvvioPensione.CAV_CalcoloTasse_Dll.NumeroAltriFam = Vb_AvvioPensione.DatiAnagrafe.NumeroAltriFam
 
             Vb_AvvioPensione.CAV_CalcoloTasse_Dll.CodiceTipoLavoro = "Pens"
-
-            Dim _ImpIrpefLordo As Decimal
 
             ' All tax inputs must be set before Ricalcola; the results read below are valid only
             ' after this call.
@@ -1107,8 +1069,6 @@ Public Class ClsCalcolo_Pensione
             End If
         End If
 
-        Dim _GiorniTotaliFigurativi As Integer = _MesiMisto * 30
-
         ' Primo giorno di riferimento per contributivo figurativo 
 
         Dim _DataInizioFiguarativo As Date = DateAdd("m", (-_MesiMisto), New Date(1995, 12, 31).AddDays(1))
@@ -1348,9 +1308,6 @@ Errore:
 
         _AnnoPensione = DataPensionamento.Year
         _AnnoPens = _AnnoPensione
-        Dim _Sesso As String
-
-        _Sesso = Vb_AvvioPensione.DatiAnagrafe.Sesso
 
         Dim _AnniPensionePrima92 As Integer
 
@@ -1827,9 +1784,6 @@ Errore:
         Dim _StipendioQuotaA As Decimal = _RecordRiepilogo(0).Item("Totale") * 12
         _ContingenzaFinale = _RecordRiepilogo(0).Item("Contingenza") * 12
 
-        Dim _StipendioQuotaAMensile As Decimal
-        _StipendioQuotaAMensile = _StipendioQuotaA
-
         ' Example: a monthly total of 2,000 and contingency of 500 give 24,000 * 1.18 + 6,000 =
         ' 34,320; at 30 percent quota A is 10,296.
         _Stipendio_QuotaA = Math.Round(_StipendioQuotaA * 1.18 + _ContingenzaFinale, 2)
@@ -1970,7 +1924,6 @@ Errore:
         ' The start never precedes the first salary month in ImportiStipendiMensili.
         If _DataVerifica > _DataIniziale Then _DataIniziale = _DataVerifica
 
-        Dim _AnnoCalcolo As Integer = _DataCessazione.Year
         Dim _ValoreIstatFinale As Single = _TabCoeff.Rows(0)("IstatFinale")
 
         Dim _NumeroMesiSomma As Integer = 0
@@ -1979,7 +1932,6 @@ Errore:
         Dim _DataFine As Date = _DataCessazione
 
         Dim _Anno As Integer = _DataIniziale.Year
-        Dim _Mese As Integer = _DataIniziale.Month
 
         Dim _ImpRetributivoCompleto As Decimal
 
@@ -2099,7 +2051,6 @@ Errore:
             Vb_AvvioPensione.DsPensione.ImportiStipendiMedi.Rows.Add(_RowPensione)
 
             _Anno = _Anno + 1
-            _Mese = 1
 
         End While
 
@@ -2222,15 +2173,12 @@ Errore:
 
         If _DataPrimoStipendio > _DataIniziale Then _DataIniziale = _DataPrimoStipendio
 
-        Dim _AnnoCalcolo As Integer = _DataCessazione.Year
-
         Dim _NumeroMesiSomma As Integer = 0
         Dim _ImpRetributivoPerContributoTotale As Decimal = 0
 
         Dim _DataFine As Date = _DataCessazione
 
         Dim _Anno As Integer = _DataIniziale.Year
-        Dim _Mese As Integer = _DataIniziale.Month
 
         Calcola_Coef_QuotaB(_DataIniziale.Year, _DataFine.Year, False, False)
 
@@ -2337,7 +2285,6 @@ Errore:
             Vb_AvvioPensione.DsPensione.ImportiStipendiMedi.Rows.Add(_RowPensione)
 
             _Anno = _Anno + 1
-            _Mese = 1
 
         End While
 
@@ -2553,9 +2500,6 @@ Errore:
 
         Dim _AnnimancantiPensione95 As Integer = _MesiTotaliPensione95 \ 12
 
-        Dim _AnniFiguraiti As Integer = 0
-        Dim _MesiFiguraiti As Integer = 0
-
         Dim _AnniPensione_Eta As Integer
         Dim _MesiPensione_Eta As Integer
 
@@ -2563,7 +2507,6 @@ Errore:
         Dim _MesiRequisito As Integer
 
         Dim _AnniRequisito_Contributivo As Integer
-        Dim _MesiRequisito_Contributivo As Integer
 
         ' ************************************************************************
         ' CALCOLA GLI ANNI NECESSARI PER LA PENSIONE DI INABILITA TOTALE
@@ -2577,9 +2520,6 @@ Errore:
 
         ' Anzianità contributiva richiesta
         _AnniRequisito_Contributivo = 40
-        _MesiRequisito_Contributivo = _AnniRequisito_Contributivo * 12
-
-        Dim _MesiTotaliIniziali As Integer = _MesiTotaliPensione
 
         ' Months missing to age 60, never negative. Example: age 52 years 6 months leaves 720 -
         ' 630 = 90 months.
@@ -2601,8 +2541,6 @@ Errore:
                 End If
 
                 If _AnniPensione > 40 Then _AnniPensione = 40
-                _AnniFiguraiti = _AnniPensione
-                _MesiFiguraiti = 0
 
             Case Is < 18
 
