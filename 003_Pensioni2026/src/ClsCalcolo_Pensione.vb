@@ -514,7 +514,7 @@ Public Class ClsCalcolo_Pensione
             '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
 
             Dim _PercentualeQuotaAFine2011 As Single = 0
-            Dim _PercentualeQuotaA As Single = 0
+            Dim _PercentualeQuotaB As Single = 0
 
             ' Calcolo la pensione  Quota B
 
@@ -579,12 +579,12 @@ Public Class ClsCalcolo_Pensione
 
                         ' Quota B percentage is the part earned after 1992. Example: 30 up to 1992
                         ' and 70 in total give quota A 30 and quota B 40.
-                        _PercentualeQuotaA = _PercentualeQuotaAFine2011 - _Fine92PercAreaC
+                        _PercentualeQuotaB = _PercentualeQuotaAFine2011 - _Fine92PercAreaC
 
                         ' PercentualeQuotaA holds the to-1992 percentage and PercentualeTotale the
                         ' total percentage.
                         PercentualeQuotaA = _Fine92PercAreaC
-                        PercentualeQuotaB = _PercentualeQuotaA
+                        PercentualeQuotaB = _PercentualeQuotaB
                         PercentualeTotale = _PercentualeQuotaAFine2011
 
 
@@ -607,11 +607,11 @@ Public Class ClsCalcolo_Pensione
                         ' --------------------------------------------
                         ' Calcolo la pensione pensionabile Quota  B
                         ' --------------------------------------------
-                        PercentualeQuotaB = _PercentualeQuotaA
+                        PercentualeQuotaB = _PercentualeQuotaB
                         ' _MesiPensione992 goes ByRef into ImpStipendioMedio_0, which clamps it to
                         ' 120 months for R calculations, so this local value may change during the
                         ' call.
-                        ImpPensQuotaB = ImpPensQuotaB_0(_DataInizialeMedio, _ApplicationDate, _DataFineRetributivo, _CodiceTipoCalcoloPensione, _PercentualeQuotaA, _DiffPercPensFinRet_92, _DiffPercPensionePensionabile, _DiffPercPensTotRetFin_2011, _ImpPensQuotaBFine2011, _ImpPensQuotaBDatapens, _ImpPensQuotaB1, _MesiPensione992, StipMedioQuotaB)
+                        ImpPensQuotaB = ImpPensQuotaB_0(_DataInizialeMedio, _ApplicationDate, _DataFineRetributivo, _CodiceTipoCalcoloPensione, _PercentualeQuotaB, _DiffPercPensFinRet_92, _DiffPercPensionePensionabile, _DiffPercPensTotRetFin_2011, _ImpPensQuotaBFine2011, _ImpPensQuotaBDatapens, _ImpPensQuotaB1, _MesiPensione992, StipMedioQuotaB)
                         ImpPensQuotaB1 = _ImpPensQuotaB1
 
                     End If
@@ -2498,7 +2498,7 @@ Errore:
 
         End If
 
-        Dim _AnnimancantiPensione95 As Integer = _MesiTotaliPensione95 \ 12
+        Dim _AnniPensione95 As Integer = _MesiTotaliPensione95 \ 12
 
         Dim _AnniPensione_Eta As Integer
         Dim _MesiPensione_Eta As Integer
@@ -2527,7 +2527,7 @@ Errore:
 
         If _MesiMancantiPensione < 0 Then _MesiMancantiPensione = 0
 
-        Select Case _AnnimancantiPensione95
+        Select Case _AnniPensione95
             Case Is >= 18
 
                 If UCase(Vb_AvvioPensione.DatiAnagrafe.Sesso) = "F" Then
