@@ -183,8 +183,8 @@ Public Class ClsCalcolo_Pensione
     ''' </summary>
     Friend Function Calcolo_Pensione_Normale(Optional ByRef _DatoErrore As String = "") As Boolean
 
-        Dim _DateAndTime As Date
-        Dim _ApplicationDate As Date
+        Dim _DataPensione As Date
+        Dim _DataTermineRuolo As Date
 
         Dim _AnniMinimiPensione As Integer
         Dim _FlagTFR As Integer
@@ -199,19 +199,19 @@ Public Class ClsCalcolo_Pensione
 
             NomeTipoCalcoloPensione = ""
 
-            _DateAndTime = Vb_AvvioPensione.DatiAnagrafe.DataPensione
+            _DataPensione = Vb_AvvioPensione.DatiAnagrafe.DataPensione
             ' The end-of-role date picks the month used as the last salary for quota A and quota
             ' B, and decides whether lire amounts are converted.
-            _ApplicationDate = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.DataTermineRuolo
+            _DataTermineRuolo = Vb_AvvioPensione.DatiAnagrafe.C_DatiUtili_Calcolo.DataTermineRuolo
 
             ' Retirement dates earlier than 31 Dec 1992 are rejected outright with no result.
-            If _DateAndTime < New Date(1992, 12, 31) Then
+            If _DataPensione < New Date(1992, 12, 31) Then
                 MsgBar("ERRORE: La data di pensionamento sembra errata", 0)
                 Return False
             End If
 
             Vb_AvvioPensione.CodiceDipende = Vb_AvvioPensione.DatiAnagrafe.CodiceDipende
-            AggiornaFormatoStampa(_ApplicationDate)
+            AggiornaFormatoStampa(_DataTermineRuolo)
 
             _AnniMinimiPensione = ValoreErrato
 
@@ -219,7 +219,7 @@ Public Class ClsCalcolo_Pensione
 
             _DataImmissioneEconomica = Vb_AvvioPensione.DatiAnagrafe.DataImmissioneEconomica
 
-            DataPensione = _DateAndTime
+            DataPensione = _DataPensione
 
             ' Always set here, so the contributory amount below is always scaled by 12/13 in this
             ' method.
@@ -302,7 +302,7 @@ Public Class ClsCalcolo_Pensione
 
             Else
 
-                _AnniMinimiPensione = AnzianitaMinimaPensione(_DateAndTime)
+                _AnniMinimiPensione = AnzianitaMinimaPensione(_DataPensione)
 
             End If
 
@@ -326,7 +326,7 @@ Public Class ClsCalcolo_Pensione
                     _AnniMinimiPensione = 0
                 Else
 
-                    _AnniMinimiPensione = AnzianitaMinimaPensione(_DateAndTime)
+                    _AnniMinimiPensione = AnzianitaMinimaPensione(_DataPensione)
 
                 End If
 
@@ -353,7 +353,7 @@ Public Class ClsCalcolo_Pensione
 
             'Verifico se posso andare in pensione per anzianità - e sono maturati gli anni di anzianità
 
-            If Not ControllaPossibileAndarePensione(_DateAndTime, _CodiceTipoPensione, NomeTipoPensione, PossibilitaPensione, PensioneConQuota103) Then Return False
+            If Not ControllaPossibileAndarePensione(_DataPensione, _CodiceTipoPensione, NomeTipoPensione, PossibilitaPensione, PensioneConQuota103) Then Return False
 
 
             Dim _AnniRetributivi As Integer
@@ -384,7 +384,7 @@ Public Class ClsCalcolo_Pensione
 
             ' Con l'opzione quota 103 il calcolo è tutto contributivo
 
-            If _OpzioneQuota103 And _DateAndTime >= New Date(2024, 9, 1) Then
+            If _OpzioneQuota103 And _DataPensione >= New Date(2024, 9, 1) Then
                 ' From 1 Sep 2024 the Quota 103 option switches the rest of this method to the
                 ' full-contributory path, which skips quota A and quota B and builds the
                 ' figurative montante.
@@ -431,7 +431,7 @@ Public Class ClsCalcolo_Pensione
                 _MesiEta = _EtaAnniData * 12 + _EtaMesiData
                 ' On success the inability results are copied to the fields; on failure the whole
                 ' calculation stops.
-                If Not CalcolaPensione_InabilitaTotale(_MontanteInabilita, _DateAndTime, _MesiEta, _MesiTotaliPensione, _MesiTotaliPensione95, _AnniRiferimento_Eta, _MesiMancantiPensione, _ImpMedInabContributivo) Then
+                If Not CalcolaPensione_InabilitaTotale(_MontanteInabilita, _DataPensione, _MesiEta, _MesiTotaliPensione, _MesiTotaliPensione95, _AnniRiferimento_Eta, _MesiMancantiPensione, _ImpMedInabContributivo) Then
 
                     NomeTipoCalcoloPensione = "Pensione di inidoneità totale non calcolata"
                     _DatoErrore = "Pensione di inidoneità totale non calcolata"
@@ -453,24 +453,24 @@ Public Class ClsCalcolo_Pensione
 
             ' The early-retirement reduction depends on the retirement date: dates in 2009 through
             ' 2011 get none, the other periods use Perc_Rid.
-            If _DateAndTime < DateSerial(2008, 12, 31) Then
+            If _DataPensione < DateSerial(2008, 12, 31) Then
 
                 ' Perc_Rid also overwrites NomeTipoPensione, so the name shown is the one set
                 ' here, not the one from ControllaPossibileAndarePensione. The last argument is
                 ' always 0 here, which selects the rules by retirement date inside Perc_Rid.
-                _PercentualeRiduzione = Perc_Rid(_MesiTotaliPensione, _EtaAnniAnnoPensione, _DateAndTime, _NumeroMesiDetrazioni)
+                _PercentualeRiduzione = Perc_Rid(_MesiTotaliPensione, _EtaAnniAnnoPensione, _DataPensione, _NumeroMesiDetrazioni)
 
-            ElseIf _DateAndTime > DateSerial(2008, 12, 31) And _DateAndTime < DateSerial(2011, 12, 31) Then
+            ElseIf _DataPensione > DateSerial(2008, 12, 31) And _DataPensione < DateSerial(2011, 12, 31) Then
 
                 _PercentualeRiduzione = 0
 
-            ElseIf _DateAndTime > DateSerial(2011, 12, 31) And _DateAndTime < DateSerial(2017, 12, 31) Then
+            ElseIf _DataPensione > DateSerial(2011, 12, 31) And _DataPensione < DateSerial(2017, 12, 31) Then
 
-                _PercentualeRiduzione = Perc_Rid(_MesiTotaliPensione, _EtaAnniAnnoPensione, _DateAndTime, _NumeroMesiDetrazioni)
+                _PercentualeRiduzione = Perc_Rid(_MesiTotaliPensione, _EtaAnniAnnoPensione, _DataPensione, _NumeroMesiDetrazioni)
 
-            ElseIf _DateAndTime >= DateSerial(2017, 12, 31) Then    ' Successivo 2018
+            ElseIf _DataPensione >= DateSerial(2017, 12, 31) Then    ' Successivo 2018
 
-                _PercentualeRiduzione = Perc_Rid(_MesiTotaliPensione, _EtaAnniAnnoPensione, _DateAndTime, _NumeroMesiDetrazioni)
+                _PercentualeRiduzione = Perc_Rid(_MesiTotaliPensione, _EtaAnniAnnoPensione, _DataPensione, _NumeroMesiDetrazioni)
 
             End If
 
@@ -541,7 +541,7 @@ Public Class ClsCalcolo_Pensione
                         ' value.
                         If _CodiceTipoCalcoloPensione = "R" And _OpzioneTuttoContributivo = False Then
 
-                            If _DateAndTime < DateSerial(2011, 12, 31) Then
+                            If _DataPensione < DateSerial(2011, 12, 31) Then
                                 _PercentualeQuotaAFine2011 = _PercFineRetributivoAreaC
                             Else
                                 _PercentualeQuotaAFine2011 = _Fine2011Perc
@@ -592,10 +592,10 @@ Public Class ClsCalcolo_Pensione
                         ' Calcolo la pensione pensionabile Quota A
                         ' --------------------------------------------
 
-                        ImpPensQuotaA = ImpPensQuotaA_0(_ApplicationDate, _Fine92PercAreaC, StipFinaleQuotaA, _ContingenzaFinaleQuotaA)
+                        ImpPensQuotaA = ImpPensQuotaA_0(_DataTermineRuolo, _Fine92PercAreaC, StipFinaleQuotaA, _ContingenzaFinaleQuotaA)
 
                         ' Importi in lire prima del 2002
-                        If _ApplicationDate < New Date(2001, 12, 31) Then
+                        If _DataTermineRuolo < New Date(2001, 12, 31) Then
 
                             ' 1936.27 lire make one euro; amounts for end-of-role dates before 31
                             ' Dec 2001 are turned into euro here.
@@ -611,7 +611,7 @@ Public Class ClsCalcolo_Pensione
                         ' _MesiPensione992 goes ByRef into ImpStipendioMedio_0, which clamps it to
                         ' 120 months for R calculations, so this local value may change during the
                         ' call.
-                        ImpPensQuotaB = ImpPensQuotaB_0(_DataInizialeMedio, _ApplicationDate, _DataFineRetributivo, _CodiceTipoCalcoloPensione, _PercentualeQuotaB, _DiffPercPensFinRet_92, _DiffPercPensionePensionabile, _DiffPercPensTotRetFin_2011, _ImpPensQuotaBFine2011, _ImpPensQuotaBDatapens, _ImpPensQuotaB1, _MesiPensione992, StipMedioQuotaB)
+                        ImpPensQuotaB = ImpPensQuotaB_0(_DataInizialeMedio, _DataTermineRuolo, _DataFineRetributivo, _CodiceTipoCalcoloPensione, _PercentualeQuotaB, _DiffPercPensFinRet_92, _DiffPercPensionePensionabile, _DiffPercPensTotRetFin_2011, _ImpPensQuotaBFine2011, _ImpPensQuotaBDatapens, _ImpPensQuotaB1, _MesiPensione992, StipMedioQuotaB)
                         ImpPensQuotaB1 = _ImpPensQuotaB1
 
                     End If
@@ -656,7 +656,7 @@ Public Class ClsCalcolo_Pensione
 
             Dim _MontanteContributivo As Decimal
 
-            _MontanteContributivo = ImpMontanteContributivo_Riepilogo(_DataInizioContributivo, _ApplicationDate, _MontanteContributivoFigurativo95, _FlagTFR)
+            _MontanteContributivo = ImpMontanteContributivo_Riepilogo(_DataInizioContributivo, _DataTermineRuolo, _MontanteContributivoFigurativo95, _FlagTFR)
 
 
             FrmVaria.EtiMontanteContributivoCal.Text = CStr(_MontanteContributivo)
@@ -666,7 +666,7 @@ Public Class ClsCalcolo_Pensione
             ' types add nothing here.
             _TotaleMontanteContributivo = _MontanteContributivo + _MontanteInabilita
 
-            If _ApplicationDate < New Date(2001, 12, 31) Then
+            If _DataTermineRuolo < New Date(2001, 12, 31) Then
                 _TotaleMontanteContributivo = _MontanteContributivo / 1936.27 + _MontanteInabilita
             End If
 
@@ -784,7 +784,7 @@ Public Class ClsCalcolo_Pensione
 
 
             ' CALCOLO IRPEF E DETRAZIONI
-            Vb_AvvioPensione.CAV_CalcoloTasse_Dll.DataCalcolo = _DateAndTime
+            Vb_AvvioPensione.CAV_CalcoloTasse_Dll.DataCalcolo = _DataPensione
             ' The taxable amount is the annual sum taken before the Quota 103 cap, the reduction
             ' and the orphan and survivor adjustments.
             Vb_AvvioPensione.CAV_CalcoloTasse_Dll.ImponibileLordo = _ImpMediaPensioneRetributiva
