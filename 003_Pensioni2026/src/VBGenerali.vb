@@ -2,13 +2,9 @@ Imports System.IO ' serve per StreamReader, StreamWriter
 Imports System.ComponentModel
 Imports System.Reflection
 Imports System.Globalization
-Imports CN_PensSt_26.ClassPensione
 Imports System.Data.OleDb
 Imports System.Data.Sql
 Imports System.Data.SqlClient
-Imports CN_PensISt_26.Vb_InpsServizi
-Imports CN_PensISt_26.Vb_Funzioni
-Imports Pensioni_2026.ClsSiNo
 
 Module VBGenerali
 

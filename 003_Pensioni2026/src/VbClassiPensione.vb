@@ -1,4 +1,3 @@
-Imports CNPensSt_26.ClsCNPensSt
 Imports CNPensIr_26.ClsCNPensIr
 
 
