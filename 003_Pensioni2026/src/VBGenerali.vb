@@ -779,7 +779,6 @@ Module VBGenerali
 
     Friend Function CambiaLireEuro(ByRef Importo As Decimal, ByVal Data As Date) As Boolean
 
-        Dim DataCorrente As Date = Data
         Select Case FlagImportiInEuro
             Case 0 ' inserimento lire in euro
                 Importo /= 1936.27
@@ -1006,7 +1005,6 @@ Module VBGenerali
             Exit Sub
         End If
 
-        Dim Anno3 As Integer = (DateDiff(DateInterval.Year, DataDa, DataA))
         Dim Mese3 As Integer = (DateDiff(DateInterval.Month, DataDa, DataA))
 
 
@@ -1060,18 +1058,14 @@ GestioneErrori:
                                        Optional ByVal DataPrecedente As DateTime = #1/1/1900#,
                                        Optional ByVal DataSuccessiva As DateTime = #1/1/1900#) As Boolean
 
-        Dim Giorno As Integer = 0
-        Dim Mese As Integer = 0
         Dim Anno As Integer = 0
         Dim DataTemp As Date
 
         Try
             DataTemp = CDate(DataCorrente)
             Dim DatoStringa() As String
-            Dim AnnoStringa As String
             DatoStringa = Split(DataCorrente, "/")
-            AnnoStringa = DatoStringa(2).ToString
-            Anno = CInt(AnnoStringa)
+            Anno = CInt(DatoStringa(2))
             If Anno < 1000 Then
                 MsgBar("Anno Mancante", 0)
                 Return False
@@ -1117,8 +1111,6 @@ GestioneErrori:
         ' esempio in cui ricerca il nome di Lavoro " L'Airone spa":
         ' Data ultima modifica  : 02/06/04
         ' Modifiche Apportate   :   la funzione viene usata qundo l'Archivio e protetto e non puo memorizzare le variazioni dell'Utente
-
-        Dim temp As String = _DatoCorrente
 
         Try
 
