@@ -630,8 +630,8 @@ Module VBGenerali
         End If
 
         Try
-            Anni = CInt(GiorniTotali \ 360)
-            Mesi = CInt(((GiorniTotali Mod 360) \ 30))
+            Anni = GiorniTotali \ 360
+            Mesi = ((GiorniTotali Mod 360) \ 30)
             Giorni = (GiorniTotali - ((Anni * 360) + (Mesi * 30)))
             Stato = 1
         Catch ex As Exception
@@ -1033,7 +1033,7 @@ Module VBGenerali
             Giorno = DateDiff("d", datAPIU, DataA)
             If Mese3 >= 12 Then
                 Anno = Anno + Mese3 \ 12
-                Mese3 = CInt(Mese3 Mod 12)
+                Mese3 = Mese3 Mod 12
             Else
                 Anno = 0
             End If
