@@ -213,7 +213,7 @@ Module VBGenerali
     ''' 0.0005164569 is the reciprocal of the 1936.27 used in CambiaLireEuro, so 1,000,000 times it
     ''' gives about 516.46. 31/12/2001 itself already returns 1.
     ''' </summary>
-    Friend Function Flag_Euro(ByVal DataCor As Date, Optional ByVal TipoValita As String = "L", Optional ByVal Valido As Boolean = True) As Single
+    Friend Function Flag_Euro(ByVal DataCor As Date, Optional ByVal TipoValuta As String = "L", Optional ByVal Valido As Boolean = True) As Single
         'calcola il tasso di cambio in euro o in lire per convertire il valore in euro
         'le procedure e salvate in lire
         If DataCor < #12/31/2001# And Valido Then Return 0.0005164569
