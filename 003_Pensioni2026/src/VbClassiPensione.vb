@@ -398,8 +398,6 @@ Mesi, Giorni, False, _GiorniMacantiFineAnno)
                 If ControllaDataNascita_Sesso() = False Then Return False
                 If IsNothing(T_RequisitiPensioneVecchiaia) Then Return False
 
-                Dim _FlagSettore As String = Vb_AvvioPensione.FlagSettoreLavoro
-
                 Dim _aaEsamina As Integer = 1900
                 Dim _FlagPreso As Boolean = False
                 ' Rows are read in table order and the first year that satisfies the
@@ -595,7 +593,6 @@ Mesi, Giorni, False, _GiorniMacantiFineAnno)
                 DataCessazione = Me.C_Anagrafe.DataCessazioneLavoro
                 DataPensione = Me.C_Anagrafe.DataPensione
                 DataCalcoloTFS_Assegnata = Me.C_Anagrafe.DataCalcoloTFS
-                Dim DataCess_Senza_Figurativa As Date = Me.C_Anagrafe.DataImmissioneEconomica
                 ' The cessation date is pushed into the TFS/TFR dates before DataCalcoloTFS is
                 ' read on the next line. Keep this order so that read follows the current
                 ' cessation date.
@@ -686,10 +683,6 @@ Mesi, Giorni, False, _GiorniMacantiFineAnno)
                 PercPensRetFine2011 = C_Anagrafe.C_DatiUtili_Calcolo.C_Misura.Fine2011Perc
                 PercPensTotRetFin = C_Anagrafe.C_DatiUtili_Calcolo.C_Misura.DataCessazionePerc
                 PercPensFineRetributivo = C_Anagrafe.C_DatiUtili_Calcolo.PercentualeContributivo
-
-                ' The value from Anni95 and mesi95 is never read in this method.
-                Dim Anni95 As Integer = ValoreErrato
-                Dim mesi95 As Integer = ValoreErrato
 
                 ' The cases are matched in order. If DataCessazione is 31/12/2011, the 2011
                 ' case takes it. The 1995 case is reached only when the contributory start is
