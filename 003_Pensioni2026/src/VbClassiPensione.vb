@@ -655,7 +655,7 @@ Mesi, Giorni, False, _GiorniMacantiFineAnno)
                 AnniPensioneCessazione = C_Anagrafe.C_DatiUtili_Calcolo.C_Misura.DataCessazioneAnni
                 MesiPensioneCessazione = C_Anagrafe.C_DatiUtili_Calcolo.C_Misura.DataCessazioneMesi
 
-                Mesida92 = CInt(C_DatePensionamento.C_Possibilita.MesiDa92)
+                Mesida92 = C_DatePensionamento.C_Possibilita.MesiDa92
 
                 AnniTotaliBuonuscita = C_Anagrafe.C_DatiUtili_Calcolo.C_Possibilita.AnniBuonuscita_DataPensione
                 MesiTotaliBuonuscita = C_Anagrafe.C_DatiUtili_Calcolo.C_Possibilita.MesiBuonuscita_DataPensione
