@@ -347,7 +347,6 @@ Module Vb_Istat
             Dim Raccordo As Single = TrovaDatoRaccordi_Anno(AnnoRaccordo)
 
             Dim AnnoB As Integer = _Annoin
-            Dim Rac_AnnoB As Single = TrovaDatoRaccordi_Anno(_AnnoFin - 1)
             ' TrovaDato_Finale caps the year to the last loaded one, so a final year beyond the
             ' table uses the latest yearly value. The expression argument leaves _AnnoFin
             ' unchanged despite ByRef.
