@@ -350,14 +350,14 @@ Module Vb_Istat
             ' TrovaDato_Finale caps the year to the last loaded one, so a final year beyond the
             ' table uses the latest yearly value. The expression argument leaves _AnnoFin
             ' unchanged despite ByRef.
-            Dim Indice_Anno_B As Single = TrovaDato_Finale(_AnnoFin - 1)
+            Dim IstatFinale As Single = TrovaDato_Finale(_AnnoFin - 1)
 
             ' Index rivalutato Globale
-            Indice_Anno_B /= Raccordo
+            IstatFinale /= Raccordo
 
             While Not AnnoB > _AnnoFin
                 Try
-                    Dim Coeff_Iva As Single = 1
+                    Dim IstatAnno As Single = 1
                     Dim Coefficiente_B As Single = 1
                     ' The last two years both get coefficient 1. _AnnoFin is measured with the
                     ' index of _AnnoFin - 1, so both compare the final index with itself and give
@@ -365,35 +365,35 @@ Module Vb_Istat
                     Select Case AnnoB
                         Case _AnnoFin
                             Coefficiente_B = 1
-                            Coeff_Iva = TrovaIndice_Rivalutato(AnnoB - 1) / Raccordo
+                            IstatAnno = TrovaIndice_Rivalutato(AnnoB - 1) / Raccordo
                         Case _AnnoFin - 1
                             Coefficiente_B = 1
-                            Coeff_Iva = TrovaIndice_Rivalutato(AnnoB) / Raccordo
+                            IstatAnno = TrovaIndice_Rivalutato(AnnoB) / Raccordo
                         Case Else
                             ' Each earlier year gets one extra point per year of distance from
                             ' _AnnoFin - 1. For example, AnnoB = 2015 with _AnnoFin = 2020 gives
                             ' 1.04.
                             Coefficiente_B = 1 + ((_AnnoFin - 1 - AnnoB) * 0.01)
-                            Coeff_Iva = TrovaIndice_Rivalutato(AnnoB) / Raccordo
+                            IstatAnno = TrovaIndice_Rivalutato(AnnoB) / Raccordo
                     End Select
 
                     ' TrovaIndice_Rivalutato returns -1 for a year with no row. Putting the final
                     ' index in its place makes Rapporto exactly 1 for that year.
-                    If Coeff_Iva < 0 Then 'Se Anni doppi, il coefficente negativo ( = -1)
-                        Coeff_Iva = Indice_Anno_B ' si suppone che l'anno rivalutato sia uguale
+                    If IstatAnno < 0 Then 'Se Anni doppi, il coefficente negativo ( = -1)
+                        IstatAnno = IstatFinale ' si suppone che l'anno rivalutato sia uguale
                     End If
                     ' Raccordo divides both terms, so it cancels here and only rescales the stored
                     ' IstatFinale and IstatAnno. Example with _AnnoFin = 2020 and AnnoB = 2017:
                     ' 102.6 / 101 gives 1.0158, and Coefficiente_B = 1.02, so CoefficienteB =
                     ' 1.0361.
-                    Dim Rapporto As Single = Math.Round(Indice_Anno_B / Coeff_Iva, 4)
+                    Dim Rapporto As Single = Math.Round(IstatFinale / IstatAnno, 4)
                     If Rapporto < 0 Then Rapporto = 1
                     ' New
                     Dim RigaAvvioArray As DataRow = DsIstat.Tables("Tab_Coef_QuotaB").NewRow
                     RigaAvvioArray("Anno") = AnnoB
                     RigaAvvioArray("CoeffAnno") = Coefficiente_B
-                    RigaAvvioArray("IstatFinale") = Indice_Anno_B
-                    RigaAvvioArray("IstatAnno") = Coeff_Iva
+                    RigaAvvioArray("IstatFinale") = IstatFinale
+                    RigaAvvioArray("IstatAnno") = IstatAnno
                     RigaAvvioArray("RapportoIstat") = Rapporto
                     RigaAvvioArray("CoefficienteB") = Math.Round(Coefficiente_B * Rapporto, 4)
                     DsIstat.Tables("Tab_Coef_QuotaB").Rows.Add(RigaAvvioArray)
