@@ -378,8 +378,6 @@ Public Class ClsCreaTabelle
 
     Friend Sub Crea_TabTipoDatiStampa(_tabella As DataTable)
         Const TIT As String = "Crea Classe "
-        Const NOMEDEFAULT As String = "DatiStampa"
-        Dim TabellaStampa As New DataTable(NOMEDEFAULT)
 
 
         Try
