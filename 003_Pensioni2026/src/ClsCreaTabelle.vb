@@ -720,7 +720,7 @@ Public Class ClsCreaTabelle
 
     End Sub
 
-    Friend Sub EldazaCreaTabellaInquadro96()
+    Friend Sub CreaTabellaInquadro96()
         ' Works on the shared VbInquadramenti.TBInquadro96 with no Try and no existing-columns
         ' check, so it must run only once per table. A second call throws DuplicateNameException
         ' to the caller.
@@ -765,7 +765,7 @@ Public Class ClsCreaTabelle
 
         End With
     End Sub
-    Friend Sub EldazaCreaTabellaRegione()
+    Friend Sub CreaTabellaRegione()
         ' Fills the shared Vb_AvvioPensione.TabRegione with no existing-columns check. Any
         ' failure, including a second call finding the columns already present, reaches ShowError
         ' with an empty text, and the exception itself is not passed on.

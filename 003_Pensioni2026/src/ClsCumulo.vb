@@ -620,7 +620,7 @@ Public Class ClsCumulo
         Return PercTot
     End Function
 
-    Friend Function EldaZaAliquotaContributiva(Anno As Integer, Tipo As String) As Single
+    Friend Function AliquotaContributivaOleDb(Anno As Integer, Tipo As String) As Single
 
 
         Dim DsLocal As New DataSet
@@ -638,7 +638,7 @@ Public Class ClsCumulo
             Adattatore.Fill(DsLocal, "AliquotaContributiva")
 
         Catch ex As Exception
-            MostraErrore(ex, "Aliquota contributiva", "EldaZaAliquotaContributiva")
+            MostraErrore(ex, "Aliquota contributiva", "AliquotaContributivaOleDb")
             Return 0.0F
         Finally
             CnStipendi.Close()

@@ -199,7 +199,7 @@ End Class
 
 ''' <summary>
 ''' Requirements of the pensions by year, and the reasons of the career events. PercCont2019 is
-''' added by Vb_Istat.EldazaCaricaTabellaContributiva at the start.
+''' added by Vb_Istat.CaricaTabellaContributiva at the start.
 ''' </summary>
 Friend Class ClsDsArchivi
     Inherits DataSet
@@ -230,7 +230,7 @@ End Class
 ''' <summary>
 ''' Tables of the salary archive: school years, contribution rates, minimum pension and the
 ''' transformation coefficients (PercentualePensioneContributivo, filled by
-''' Vb_Istat.EldazaCaricaTabellaContributiva).
+''' Vb_Istat.CaricaTabellaContributiva).
 ''' </summary>
 Friend Class ClsDsStipendi
     Inherits DataSet

@@ -238,7 +238,7 @@ Public Class ClsMontanteContributivo
 		Return Montante
 	End Function
 
-	Friend Function EldazaAliquotaContribuzione(ByVal Anno As Integer,
+	Friend Function AliquotaContribuzioneOleDb(ByVal Anno As Integer,
 		ByVal Tipo As String) As Single
 
 		Dim CnStipData As New DataSet
@@ -254,7 +254,7 @@ Public Class ClsMontanteContributivo
 			DaAliquotaContr.Fill(CnStipData, "AliquotaContributiva")
 
 		Catch ex As Exception
-			MostraErrore(ex, "Aliquota contributiva", "EldazaAliquotaContribuzione")
+			MostraErrore(ex, "Aliquota contributiva", "AliquotaContribuzioneOleDb")
 			Return 0
 		Finally
 			' Also runs on the early Return, so the connection is closed on both paths.

@@ -229,7 +229,7 @@ Partial Public Class Cls_DatiUtili_CalcoloMisura
     ''' Only one row is used. Identity, age and part-time fields are written only when the row is
     ''' created. An existing row keeps those values, and only the results below are overwritten.
     ''' </summary>
-    Private Function EldazaAggiorna_RigaDatiUtiliPensione() As Boolean
+    Private Function Aggiorna_RigaDatiUtiliPensione() As Boolean
 
         Try
             If TabellaDatiUtili.Rows.Count = 0 Then

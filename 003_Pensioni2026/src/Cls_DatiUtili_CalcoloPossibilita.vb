@@ -367,7 +367,7 @@ Public Class Cls_DatiUtili_CalcoloPossibilita
         Return False
     End Function
 
-    Private Function EldazaTrovaData35AnniOpzioneDonna(ByRef _Data35Anni As Date) As Boolean
+    Private Function TrovaData35AnniOpzioneDonna(ByRef _Data35Anni As Date) As Boolean
         Dim _DataRuolo As Date = DateSerial(2015, 12, 31)
         Dim _ServiziTotGGSopp As Integer = 12586
         Dim Data35Anni As Date = DataErrata

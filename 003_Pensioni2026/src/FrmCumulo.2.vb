@@ -5,7 +5,7 @@ Partial Public Class FrmCumulo
     '*---------------------------------------------------------------
     '*   Posizioni~
     '*---------------------------------------------------------------
-    Private Sub EldazaBdsImporti_CurrentChanged(sender As Object, e As EventArgs)
+    Private Sub BdsImporti_CurrentChanged(sender As Object, e As EventArgs)
         Dim TestoCorrente As String
         TestoCorrente = CStr(CType(sender, BindingManagerBase).Current)
     End Sub

@@ -116,7 +116,7 @@ Module VBGenerali
     ''' Single version. Only 1 to 9 decimals are forced, so 0 and 10 fall through to the size bands.
     ''' Only the -200 branch clears the label first.
     ''' </summary>
-    Friend Function EldazaAggiornaEtichetta(ByRef Nome As Label,
+    Friend Function AggiornaEtichettaSingle(ByRef Nome As Label,
                    Optional ByVal Valore As Single = -1000.0F, Optional ByVal DataValore As DateTime = #1/1/1900#, Optional ByVal NumeroDecimali As Integer = -1000) As Boolean
 
         'Genere            : Funzione
@@ -172,7 +172,7 @@ Module VBGenerali
     ''' is shown only once the text is longer than 2 characters, so the first keystrokes of a
     ''' partial entry stay silent.
     ''' </summary>
-    Friend Sub EldazaAggiornaValore_CaselleTesto_Trasformazioni_Punto(sender As Object, ByRef ClasseCorrente As Object, Optional EffettuaCalcolo As Boolean = True)
+    Friend Sub AggiornaValore_CaselleTesto_Trasformazioni_Punto(sender As Object, ByRef ClasseCorrente As Object, Optional EffettuaCalcolo As Boolean = True)
 
         'Scopo : verifica esistenza dati nella maschera inseriti senza rilancio eventi textChanged (tab->tab)
         'posizionando l'indicatore di Registra a true altrimenti non li registra su file
@@ -1054,7 +1054,7 @@ GestioneErrori:
     ''' True only when the text parses as a date and its third "/" part is a number of at least
     ''' 1000. "5/3/20" gives "Anno Mancante", and text without two slashes gives False.
     ''' </summary>
-    Friend Function EldazaControllaData(ByRef DataCorrente As String,
+    Friend Function ControllaData(ByRef DataCorrente As String,
                                        Optional ByVal DataPrecedente As DateTime = #1/1/1900#,
                                        Optional ByVal DataSuccessiva As DateTime = #1/1/1900#) As Boolean
 

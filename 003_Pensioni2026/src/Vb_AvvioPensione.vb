@@ -20,7 +20,7 @@ Module Vb_AvvioPensione
     Friend SepC As Integer
     Friend DatoFormat As String = "###,###,###.#0"
     ''' <summary>
-    ''' Only the Eldaza OleDb variants use it; the program reads the tables in memory. Left unset:
+    ''' Only the OleDb variants use it; the program reads the tables in memory. Left unset:
     ''' Mono has no OleDb, and its constructor throws there.
     ''' </summary>
     Friend CnStipendi As OleDb.OleDbConnection
@@ -47,7 +47,7 @@ Module Vb_AvvioPensione
 
     ''' <summary>
     ''' Loads everything the program reads before its first window opens. It must run once:
-    ''' Crea_DsISTAT and the Eldaza builders add tables and columns that a second call finds
+    ''' Crea_DsISTAT and the table builders add tables and columns that a second call finds
     ''' already there.
     ''' </summary>
     Friend Sub CaricaDatiAvvio()
@@ -57,12 +57,12 @@ Module Vb_AvvioPensione
 
             Separatore_Decimale()
             Vb_Istat.Crea_DsISTAT()
-            Vb_Istat.EldazaCaricaTabellaContributiva()
+            Vb_Istat.CaricaTabellaContributiva()
             Dim C_TabelleIrpef As New CNPensIr_26.ClsTabelleIRPEF
 
             Dim CreaTab As New ClsCreaTabelle
-            CreaTab.EldazaCreaTabellaRegione()
-            CreaTab.EldazaCreaTabellaInquadro96()
+            CreaTab.CreaTabellaRegione()
+            CreaTab.CreaTabellaInquadro96()
 
             CaricaTabellaRegione()
             CaricaTabMansione()

@@ -2,7 +2,7 @@ Module Vb_DsArc
 
     ''' <summary>
     ''' Rate of the column Tipo (e.g. LavDip_Statali) of AliquotaContributiva for the year. As in the
-    ''' Eldaza OleDb variants, years outside the table take the nearest year's rate and a year
+    ''' OleDb variants, years outside the table take the nearest year's rate and a year
     ''' missing inside it gives 0. Stato is not read.
     ''' </summary>
     Friend Function AliquotaContribuzione(ByVal Anno As Integer, ByVal Tipo As String, ByVal Stato As Integer) As Single

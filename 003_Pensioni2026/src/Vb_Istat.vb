@@ -560,9 +560,9 @@ Module Vb_Istat
 
 #End Region
 
-#Region "EldazaAvvio"
+#Region "Avvio"
 
-    Friend Sub EldazaCaricaTabellaContributiva()
+    Friend Sub CaricaTabellaContributiva()
 
         ' Tables.Add throws if PercCont2019 already exists in DsArchivi.
         Dim Tabella As DataTable = DsArchivi.Tables.Add("PercCont2019")
