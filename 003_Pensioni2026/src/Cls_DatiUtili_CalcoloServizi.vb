@@ -100,7 +100,7 @@ Public Class Cls_DatiUtili_CalcoloServizi
         Dim Mm As Integer
         Dim Gg As Integer
 
-        If C_Tab_Valori.GiorniTotaliPreuolo_Pens <= 0 Then
+        If C_Tab_Valori.GiorniTotaliPreruolo_Pens <= 0 Then
             C_preruolo.FlagValidoPensione = False
         Else
             ' Rows 2 to 6 are the pre-permanent rows. Rows not valid for the pension add nothing.

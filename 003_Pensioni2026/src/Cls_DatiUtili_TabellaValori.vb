@@ -48,7 +48,7 @@ Public Class Cls_DatiUtili_TabellaValori
     ''' <summary>
     ''' Slots 2 to 6, the services before the role.
     ''' </summary>
-    Friend ReadOnly Property GiorniTotaliPreuolo_Pens() As Integer
+    Friend ReadOnly Property GiorniTotaliPreruolo_Pens() As Integer
         Get
             Dim Totale As Integer = 0
             For MyInd As Integer = 2 To 6

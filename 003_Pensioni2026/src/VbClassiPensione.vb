@@ -68,7 +68,7 @@ Module VbClassiPensione
         Friend MesiFineAnnoPens As Short = ValoreErrato
         Friend GiorniFineAnnoPens As Short = ValoreErrato
         Friend GiorniTotaliFineAnnoPens As Short = ValoreErrato
-        Friend GiorniMacantiFineAnnoPens As Short = ValoreErrato
+        Friend GiorniMancantiFineAnnoPens As Short = ValoreErrato
 
         Friend AnniCessazione As Short = Short.MinValue
         Friend MesiCessazione As Short = Short.MinValue
@@ -78,7 +78,7 @@ Module VbClassiPensione
         Friend MesiFineAnnoCess As Short = ValoreErrato
         Friend GiorniFineAnnoCess As Short = ValoreErrato
         Friend GiorniTotaliFineAnnoCess As Short = ValoreErrato
-        Friend GiorniMacantiFineAnnoCess As Short = ValoreErrato
+        Friend GiorniMancantiFineAnnoCess As Short = ValoreErrato
         Private _DataPensioneVecchiaia As Date = Nothing
 
         Public Property DataPensioneP(Optional ByVal EffettuaRicalcolo As Boolean = True) As Date
@@ -285,7 +285,7 @@ Module VbClassiPensione
                     If _DataPensione <= DataErrata Then Throw New InvalidOperationException("La data di pensionamento sembra errata - Impossibile calcolare l'età")
                     If _DataPensione <= _DataNascita Then Throw New InvalidOperationException("La data pensionemento è anteriore a quella di nascita - Impossibile calcolare l'età")
                     FlagCalcoloPens = Me._Calcola(_DataPensione, AnniPensione, MesiPensione, GiorniPensione, GiorniTotaliPensione,
-                                                  AnniFineAnnoPens, MesiFineAnnoPens, GiorniFineAnnoPens, GiorniTotaliFineAnnoPens, GiorniMacantiFineAnnoPens)
+                                                  AnniFineAnnoPens, MesiFineAnnoPens, GiorniFineAnnoPens, GiorniTotaliFineAnnoPens, GiorniMancantiFineAnnoPens)
                 End If
 
                 If Tipo = "C" Or Tipo = "N" Then
@@ -293,7 +293,7 @@ Module VbClassiPensione
                     If _DataCessazione <= DataErrata Then Throw New InvalidOperationException("La data di Cessazione sembra errata - Impossibile calcolare l'età")
                     If _DataCessazione <= _DataNascita Then Throw New InvalidOperationException("La data cessazione è anteriore a quella di nascita - Impossibile calcolare l'età")
                     FlagCalcoloCess = Me._Calcola(_DataCessazione, AnniCessazione, MesiCessazione, GiorniCessazione, GiorniTotaliCessazione,
-                                                  AnniFineAnnoCess, MesiFineAnnoCess, GiorniFineAnnoCess, GiorniTotaliFineAnnoCess, GiorniMacantiFineAnnoCess)
+                                                  AnniFineAnnoCess, MesiFineAnnoCess, GiorniFineAnnoCess, GiorniTotaliFineAnnoCess, GiorniMancantiFineAnnoCess)
                 End If
 
                 If Tipo = "S" Or Tipo = "N" Then
@@ -314,7 +314,7 @@ Module VbClassiPensione
         End Function
 
         Private Function _Calcola(ByVal _DataFin As Date, ByRef _Anni As Short, ByRef _Mesi As Short, ByRef _Giorni As Short, ByRef _GiorniTotali As Integer,
-Optional ByRef _AnniFineAnno As Short = Short.MinValue, Optional ByRef _MesiFineAnno As Short = Short.MinValue, Optional ByRef _GiorniFineAnno As Short = Short.MinValue, Optional ByRef _GiorniTotaliFineAnno As Short = Short.MinValue, Optional ByRef _GiorniMacantiFineAnno As Short = Short.MinValue) As Boolean
+Optional ByRef _AnniFineAnno As Short = Short.MinValue, Optional ByRef _MesiFineAnno As Short = Short.MinValue, Optional ByRef _GiorniFineAnno As Short = Short.MinValue, Optional ByRef _GiorniTotaliFineAnno As Short = Short.MinValue, Optional ByRef _GiorniMancantiFineAnno As Short = Short.MinValue) As Boolean
             _Anni = Short.MinValue
             _Mesi = Short.MinValue
             _Giorni = Short.MinValue
@@ -339,7 +339,7 @@ _MesiFineAnno, _GiorniFineAnno, False, _GiorniTotaliFineAnno)
                 ' Only the last output of this call is kept: the days from _DataFin to 31
                 ' December of the same year. Ani, Mesi and Giorni are discarded.
                 VBGenerali.CalcDiffDate(_DataFin, _dataFineAnno, Ani,
-Mesi, Giorni, False, _GiorniMacantiFineAnno)
+Mesi, Giorni, False, _GiorniMancantiFineAnno)
 
                 Return True
 
@@ -370,7 +370,7 @@ Mesi, Giorni, False, _GiorniMacantiFineAnno)
             ' The "mancanti" fields are reset to Short.MinValue here, but they start at
             ' ValoreErrato when declared. A caller testing for "not computed" must accept
             ' either value.
-            GiorniMacantiFineAnnoPens = Short.MinValue
+            GiorniMancantiFineAnnoPens = Short.MinValue
 
             AnniCessazione = Short.MinValue
             MesiCessazione = Short.MinValue
@@ -380,7 +380,7 @@ Mesi, Giorni, False, _GiorniMacantiFineAnno)
             MesiFineAnnoCess = ValoreErrato
             GiorniFineAnnoCess = ValoreErrato
             GiorniTotaliFineAnnoCess = ValoreErrato
-            GiorniMacantiFineAnnoCess = Short.MinValue
+            GiorniMancantiFineAnnoCess = Short.MinValue
 
         End Sub
 
