@@ -446,9 +446,7 @@ Friend Class ClsPensione_CalcoloDatiUtili
                                        ByVal _AP As Integer,
                                        ByVal _MP As Integer,
                                        ByVal _GP As Integer)
-        Dim DataImp1 As Date
         Dim DifImpa As Integer = 0, DifImpM As Integer = 0, DifImpg As Integer = 0
-        Dim _GTotimp As Integer = _AP * 365 + _MP * 30 + _GP + _AP \ 4
         Dim _GImpCorrente As Integer = _AP * 360 + _MP * 30 + _GP
         Dim MiaData As Date
         Dim GiorniFinemese As Integer
@@ -463,7 +461,7 @@ Friend Class ClsPensione_CalcoloDatiUtili
 
         Dim Limite As Integer = 0 'porto Miadata all'inizio periodo
         Do
-            Dim DataInizioMese As Date, DataFineMese As Date
+            Dim DataFineMese As Date
             DataFineMese = DateSerial(MiaData.Year, MiaData.Month + 1, 1)
             DataFineMese = DataFineMese.AddDays(-1)
             GiorniFinemese = DataFineMese.Day
@@ -508,9 +506,6 @@ Friend Class ClsPensione_CalcoloDatiUtili
     Friend ReadOnly Property AggiornaRigaDatiUtiliPensione() As Boolean
         Get
             Try
-                Dim TestoImppa As String
-                TestoImppa = "C0"
-
                 ' The table is bound and emptied only on first use, when it still has no columns.
                 If TabellaDatiUtili.Columns.Count = 0 Then
                     TabellaDatiUtili = DsCalcoli.Tables("DatiUtiliPensione")
@@ -591,17 +586,13 @@ Friend Class ClsPensione_CalcoloDatiUtili
     Public Sub CalcolaPercentualiPensione()
         Dim AFinoAfineAnno As Integer, MFinoAfineAnno As Integer, GFinoAfineAnno As Integer
         Dim ATotImp As Integer, MTotImp As Integer, GTotImp As Integer
-        Dim AnniResidui As Integer, MesiResidui As Integer
         Dim ATotImp_preruolo As Integer = 0, MTotImp_preruolo As Integer = 0, GTotImp_preruolo As Integer = 0
-        Dim DataImmissione As Date
         Try
 
             AFinoAfineAnno = 0
             MFinoAfineAnno = 0
             GFinoAfineAnno = 0
             ATotImp = 0 : MTotImp = 0 : GTotImp = 0
-            AnniResidui = 0 : MesiResidui = 0
-            DataImmissione = DatiAnagrafe.DataImmissioneEconomica
             _DataFigurativaInizioPreruolo = C_TabellaDatiUtili.DataFigurativaInizioPreruolo
             ' Every cut-off count depends on this date. Without it the method leaves all
             ' percentages as they were.
@@ -611,8 +602,6 @@ Friend Class ClsPensione_CalcoloDatiUtili
                 Exit Sub
             End If
             Dim MesiTotFinoa95 As Integer
-            Dim AnniTotFinoA95 As Integer
-            Dim GiorniTotFinoA95 As Integer
             ' The 1995 cut-off is counted without the part-time deduction, unlike every other
             ' cut-off here.
             MesiUtiliPensione2019(_DataFigurativaInizioPreruolo, #12/31/1995#, ATotImp, MTotImp, GTotImp, Fine95Mesi, Fine95Anni, 0, False)
@@ -700,11 +689,6 @@ Friend Class ClsPensione_CalcoloDatiUtili
                                             FlagPartTime As Boolean) As Boolean
         ' All outputs are zeroed first, so every early False return leaves them at 0.
         GiorniUtili = 0 : MesiUtili = 0 : AnniUtili = 0 : MesiArrot = 0 : AnniArrot = 0
-        Dim AnniImp01 As Integer = C_TabellaDatiUtili.GiorniTotaliPensione(10)
-        Dim AnniImp02 As Integer = C_TabellaDatiUtili.GiorniTotaliPensione(11)
-        Dim AnniImp03 As Integer = C_TabellaDatiUtili.GiorniTotaliPensione(12)
-        Dim AnniImp04 As Integer = C_TabellaDatiUtili.GiorniTotaliPensione(13)
-        Dim AnniImpTot As Integer = C_TabellaDatiUtili.GiorniTotaliPensione(14)
 
         Try
             If Datainizio = DataErrata Or DataFine = DataErrata Then
@@ -712,7 +696,6 @@ Friend Class ClsPensione_CalcoloDatiUtili
                 Return False
             End If
 
-            Dim DataImmissione As Date = Datainizio
             Dim DataCessazione As Date = DatiAnagrafe.DataCessazioneLavoro
             If Datainizio <= DateSerial(1950, 1, 1) Then
                 DatoErrore = _DatoErrore & "La data di immissione sembra errata"
