@@ -335,10 +335,9 @@ Friend Class ClsPensione_CalcoloDatiUtili
             ' Earlier rows of type 'CL' are removed so that a rerun does not leave duplicates.
             ' Delete drops rows added since the last AcceptChanges and only marks the others as
             ' deleted.
-            Dim RigaPreruolo() As DataRow = DsCalcoli.Tables("DatiUtiliPensione").Select("CodiceTipodato= 'CL'")
-            For RigaNr As Integer = 0 To RigaPreruolo.Length - 1
-                Dim Riga As DataRow = RigaPreruolo(RigaNr)
-                Riga.Delete()
+            Dim RigheCL() As DataRow = DsCalcoli.Tables("DatiUtiliPensione").Select("CodiceTipodato= 'CL'")
+            For RigaNr As Integer = 0 To RigheCL.Length - 1
+                RigheCL(RigaNr).Delete()
 
             Next
         Catch ex As Exception
@@ -391,13 +390,13 @@ Friend Class ClsPensione_CalcoloDatiUtili
 
         Try
             Dim AnnitempoParziale As Integer = 0
-            Dim MeesitemoParziale As Integer = 0
-            Dim RitornoTempoparziale As Boolean = CalcolaMesiPartTime(DatiAnagrafe.DataCessazioneLavoro, AnnitempoParziale, MeesitemoParziale)
+            Dim MesiTempoParziale As Integer = 0
+            Dim RitornoTempoparziale As Boolean = CalcolaMesiPartTime(DatiAnagrafe.DataCessazioneLavoro, AnnitempoParziale, MesiTempoParziale)
 
             ' The part-time years and months are overwritten only when the calculation succeeds.
             If RitornoTempoparziale = True Then
                 PartTimeAnni = AnnitempoParziale
-                PartTimeMesi = MeesitemoParziale
+                PartTimeMesi = MesiTempoParziale
             End If
 
         Catch ex As Exception
