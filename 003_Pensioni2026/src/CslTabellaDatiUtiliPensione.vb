@@ -280,9 +280,6 @@ Public Class CslTabellaDatiUtiliPensione
         Dim MyMesi As Integer = 0
         Dim MyAnni As Integer = 0
         Dim MyGiorni As Integer = 0
-        Dim Myn As Integer = 0
-
-        Dim MyRecValidi As Integer = 0
 
         If _DataInizioruolo = DataErrata Then
             _DataFigurativaInizioPreruolo = DataErrata
@@ -332,7 +329,6 @@ Public Class CslTabellaDatiUtiliPensione
         Dim MyGiorni As Integer = 0
         Dim MyMesi As Integer = 0
         Dim MyAnni As Integer = 0
-        Dim MyTotGiorni As Integer = ((_AP * 365) + (_MP * 30) + _GP) + (_AP \ 4)
         ' Target span in 360-day units (years of 360, months of 30), the same units CalcDiffDate
         ' results are turned into below.
         Dim MyTotGiorniNew As Integer = (_AP * 360) + (_MP * 30) + _GP
@@ -420,7 +416,6 @@ Public Class CslTabellaDatiUtiliPensione
         Dim MyAnni As Integer = 0
         Dim MyMesi As Integer = 0
         Dim MyGiorni As Integer = 0
-        Dim MyTotGiorni As Integer = 0
 
         Call CalcDiffDate(_DataInizioruolo, _DataTerminePeriodo, MyAnni, MyMesi, MyGiorni, True, 0)
 
