@@ -30,11 +30,11 @@ Public Class ClsDatiFormAnagrafe
     Private _DataImmissioneGiuridicaP As String = ""
     Private _DataImmissioneGiuridica As Date = DataErrata
     ''' <summary>
-    ''' Day and Month of DataErrata are both 1, so month fields start at 1 and year fields at 1900.
+    ''' Month fields start at the month of DataErrata, 1, and year fields at its year, 1900.
     ''' </summary>
-    Private _MeseCalcoloStipendio As Integer = DataErrata.Day
+    Private _MeseCalcoloStipendio As Integer = DataErrata.Month
     Private _AnnoCalcoloStipendio As Integer = DataErrata.Year
-    Private _MesePensione As Integer = DataErrata.Day
+    Private _MesePensione As Integer = DataErrata.Month
     Private _AnnoPensione As Integer = DataErrata.Year
     Private _FlagDataCessazioneFornita As Boolean = False
     Private _MeseCessazioneFornito As Integer = DataErrata.Month
