@@ -53,7 +53,7 @@ Public Class ClsAnagrafe
     Friend NoMinimo As Boolean = False              'Per la diretta settare a FALSE
     Friend OrfanoGuerra As Boolean = False          'Per la diretta settare a FALSE (da verificare)
     Friend MesiConvenzionaliBuon As Short = 0       '0 in quanto la pensione è calcolata all'ultimo mese
-    Friend DataInizioUsoEmolumenti As New Date(1900, 1, 1)
+    Friend DataInizioUsoEmolumenti As Date = DataErrata
     Friend NomeMansione As String
     Friend FlagUsaEmolumenti As Boolean = False  'Recuperare il valore dall'anagrafica
     Friend Flag18_Contributivo As Boolean = True 'Recuperare il valore dall'anagrafica
@@ -113,7 +113,7 @@ Public Class ClsAnagrafe
             ' Types of 1 or more use the stored date, and negative types fall back to 1/1/1900.
             If _TipoCalcoloTFS_TFR = 0 Then
                 If DataImmissioneGiuridica < DateSerial(2001, 1, 1) Then
-                    X = DateSerial(1900, 1, 1)
+                    X = DataErrata
                 Else
                     X = DataImmissioneGiuridica
                 End If
@@ -121,7 +121,7 @@ Public Class ClsAnagrafe
                 If TipoCalcoloTFS_TFR >= 1 Then
                     X = _DataInizioTFR
                 Else
-                    X = DateSerial(1900, 1, 1)
+                    X = DataErrata
                 End If
             End If
             Return X
