@@ -9,7 +9,7 @@ Friend Class ClsPensione_CalcoloDatiUtili
     ''' This must be assigned before any property below is read or set, since they all go through
     ''' it.
     ''' </summary>
-    Friend C_TabellaDatiUtili As CslTabellaDatiUtiliPensione
+    Friend C_TabellaDatiUtili As ClsTabellaDatiUtiliPensione
     Private RigaDatiUtiliPensione As DataRow
     Friend CalcoloEffettuato As Boolean = False
     Friend DatoErrore As String = ""

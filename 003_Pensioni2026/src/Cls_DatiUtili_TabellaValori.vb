@@ -1,10 +1,10 @@
 ''' <summary>
-''' The table of service slots that the 2026 calculation reads. It is CslTabellaDatiUtiliPensione
+''' The table of service slots that the 2026 calculation reads. It is ClsTabellaDatiUtiliPensione
 ''' with the names the calculation uses: the hire date set through DataImmissione is the start of
 ''' the role, read back as Ruolo, DataInizioRuolo and DataImmissioneEconomica.
 ''' </summary>
 Public Class Cls_DatiUtili_TabellaValori
-    Inherits CslTabellaDatiUtiliPensione
+    Inherits ClsTabellaDatiUtiliPensione
 
     Friend Property DataImmissione(Optional CkRicalcola As Boolean = False) As Date
         Get

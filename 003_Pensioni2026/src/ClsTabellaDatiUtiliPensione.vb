@@ -1,4 +1,4 @@
-Public Class CslTabellaDatiUtiliPensione
+Public Class ClsTabellaDatiUtiliPensione
 
     ''' <summary>
     ''' Sixteen service slots, 0 to 15. Slot 1 is the role period filled by CalcolaRuolo, slots 2 to
